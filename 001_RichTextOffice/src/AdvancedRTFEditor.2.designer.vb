@@ -1,0 +1,55 @@
+Partial Class AdvancedRTFEditor
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents MainToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents NewButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FileSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CutButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CopyButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PasteButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ClipboardSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents UndoButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RedoButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents HistorySeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InsertImageButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ImageSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents IndentButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OutdentButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents IndentSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BulletButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NumberingButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FormatToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents LtrButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RtlButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FontLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents FontComboBox As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents SizeLabel As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents SizeComboBox As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents SizeSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BoldButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ItalicButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents UnderlineButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StyleSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LeftAlignButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CenterAlignButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RightAlignButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AlignmentSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SuperscriptButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SubscriptButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ScriptSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ClearFormatButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ColorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FontColorButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents HighlightButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents JustifyButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TableButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExtraButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents BoldMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ItalicMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnderlineMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSeparator1 As System.Windows.Forms.ToolStripSeparator
+End Class
