@@ -42,16 +42,7 @@ Public Class ProductsDatabaseToolsTests
     <Fact>
     Public Sub StartListsProductsAndServers()
         OnUi(Sub()
-                 Dim app As New Global.MZ_Products_Database_Tools.My.MyApplication()
-                 Dim checkedForm As Form1 = Nothing
-                 Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
-                 AddHandler timer.Tick, Sub()
-                                            timer.Stop()
-                                            checkedForm = Global.MZ_Products_Database_Tools.My.MyProject.Forms.Form1
-                                            checkedForm.Close()
-                                        End Sub
-                 timer.Start()
-                 app.Run(New String() {})
+                 Dim checkedForm = CType(StartedMainForm(New Global.MZ_Products_Database_Tools.My.MyApplication()), Form1)
                  Assert.Equal({"MZ Cheque Print Basic", "MZ Cheque Print Pro", "MZ Cheque Print Ultimate", "MZ Cheque Print Ultimate Network", "MZ Magic Brain"}, checkedForm.ComboBox1.Items.Cast(Of String))
                  Assert.Equal("Backup", checkedForm.ComboBox2.Text)
                  Assert.Equal(2, checkedForm.cbServerNames.Items.Count)

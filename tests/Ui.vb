@@ -70,6 +70,24 @@ Module Ui
         Return seen
     End Function
 
+    ''' <summary>
+    ''' Starts a program as its Main does, through its My.Application, and returns the main form
+    ''' that the start opened, once a timer has closed it again.
+    ''' </summary>
+    Function StartedMainForm(app As Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase) As Form
+        Dim opened As Form = Nothing
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   timer.Stop()
+                                   opened = Application.OpenForms(0)
+                                   opened.Close()
+                               End Sub
+        timer.Start()
+        app.Run(New String() {})
+        timer.Dispose()
+        Return opened
+    End Function
+
     Private Sub AnswerDialog(dialog As Form, fileName As String)
         Dim all = AllControls(dialog)
         If fileName Is Nothing Then

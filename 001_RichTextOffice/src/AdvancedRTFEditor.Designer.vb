@@ -397,7 +397,7 @@ Partial Class AdvancedRTFEditor
         'btnTable
         '
         Me.btnTable.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.btnTable.Image = My.Resources.ToolbarIcons.table
+        Me.btnTable.Image = My.Resources.ChequeResources.table
         Me.btnTable.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.btnTable.Name = "btnTable"
         Me.btnTable.Size = New System.Drawing.Size(23, 22)
@@ -411,7 +411,7 @@ Partial Class AdvancedRTFEditor
         '
         'BoldToolStripMenuItem
         '
-        Me.BoldToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_bold
+        Me.BoldToolStripMenuItem.Image = My.Resources.ChequeResources.text_bold
         Me.BoldToolStripMenuItem.Name = "BoldToolStripMenuItem"
         Me.BoldToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.BoldToolStripMenuItem.Text = "Bold"
@@ -419,7 +419,7 @@ Partial Class AdvancedRTFEditor
         '
         'ItalicToolStripMenuItem
         '
-        Me.ItalicToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_italic
+        Me.ItalicToolStripMenuItem.Image = My.Resources.ChequeResources.text_italic
         Me.ItalicToolStripMenuItem.Name = "ItalicToolStripMenuItem"
         Me.ItalicToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.ItalicToolStripMenuItem.Text = "Italic"
@@ -427,7 +427,7 @@ Partial Class AdvancedRTFEditor
         '
         'UnderlineToolStripMenuItem
         '
-        Me.UnderlineToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_underline
+        Me.UnderlineToolStripMenuItem.Image = My.Resources.ChequeResources.text_underline
         Me.UnderlineToolStripMenuItem.Name = "UnderlineToolStripMenuItem"
         Me.UnderlineToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.UnderlineToolStripMenuItem.Text = "Underline"
@@ -442,21 +442,21 @@ Partial Class AdvancedRTFEditor
         '
         'LeftToolStripMenuItem
         '
-        Me.LeftToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_left
+        Me.LeftToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_left
         Me.LeftToolStripMenuItem.Name = "LeftToolStripMenuItem"
         Me.LeftToolStripMenuItem.Size = New System.Drawing.Size(109, 22)
         Me.LeftToolStripMenuItem.Text = "Left"
         '
         'CenterToolStripMenuItem
         '
-        Me.CenterToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_center
+        Me.CenterToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_center
         Me.CenterToolStripMenuItem.Name = "CenterToolStripMenuItem"
         Me.CenterToolStripMenuItem.Size = New System.Drawing.Size(109, 22)
         Me.CenterToolStripMenuItem.Text = "Center"
         '
         'RightToolStripMenuItem
         '
-        Me.RightToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_right
+        Me.RightToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_right
         Me.RightToolStripMenuItem.Name = "RightToolStripMenuItem"
         Me.RightToolStripMenuItem.Size = New System.Drawing.Size(109, 22)
         Me.RightToolStripMenuItem.Text = "Right"
@@ -468,7 +468,7 @@ Partial Class AdvancedRTFEditor
         '
         'JustifyToolStripMenuItem1
         '
-        Me.JustifyToolStripMenuItem1.Image = My.Resources.ToolbarIcons.text_align_justify
+        Me.JustifyToolStripMenuItem1.Image = My.Resources.ChequeResources.text_align_justify
         Me.JustifyToolStripMenuItem1.Name = "JustifyToolStripMenuItem1"
         Me.JustifyToolStripMenuItem1.Size = New System.Drawing.Size(109, 22)
         Me.JustifyToolStripMenuItem1.Text = "Justify"
@@ -481,7 +481,7 @@ Partial Class AdvancedRTFEditor
         '
         'FontToolStripMenuItem
         '
-        Me.FontToolStripMenuItem.Image = My.Resources.ToolbarIcons.font
+        Me.FontToolStripMenuItem.Image = My.Resources.ChequeResources.font
         Me.FontToolStripMenuItem.Name = "FontToolStripMenuItem"
         Me.FontToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.FontToolStripMenuItem.Text = "Font"
@@ -493,14 +493,14 @@ Partial Class AdvancedRTFEditor
         '
         'SuperscriptToolStripMenuItem
         '
-        Me.SuperscriptToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_superscript
+        Me.SuperscriptToolStripMenuItem.Image = My.Resources.ChequeResources.text_superscript
         Me.SuperscriptToolStripMenuItem.Name = "SuperscriptToolStripMenuItem"
         Me.SuperscriptToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.SuperscriptToolStripMenuItem.Text = "Superscript"
         '
         'SubscriptToolStripMenuItem
         '
-        Me.SubscriptToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_subscript
+        Me.SubscriptToolStripMenuItem.Image = My.Resources.ChequeResources.text_subscript
         Me.SubscriptToolStripMenuItem.Name = "SubscriptToolStripMenuItem"
         Me.SubscriptToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.SubscriptToolStripMenuItem.Text = "Subscript"
@@ -512,14 +512,14 @@ Partial Class AdvancedRTFEditor
         '
         'InsertImageToolStripMenuItem
         '
-        Me.InsertImageToolStripMenuItem.Image = My.Resources.ToolbarIcons.image
+        Me.InsertImageToolStripMenuItem.Image = My.Resources.ChequeResources.image
         Me.InsertImageToolStripMenuItem.Name = "InsertImageToolStripMenuItem"
         Me.InsertImageToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.InsertImageToolStripMenuItem.Text = "Insert Image"
         '
         'InsertTableToolStripMenuItem
         '
-        Me.InsertTableToolStripMenuItem.Image = My.Resources.ToolbarIcons.table
+        Me.InsertTableToolStripMenuItem.Image = My.Resources.ChequeResources.table
         Me.InsertTableToolStripMenuItem.Name = "InsertTableToolStripMenuItem"
         Me.InsertTableToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.InsertTableToolStripMenuItem.Text = "Insert Table"
@@ -756,21 +756,21 @@ Partial Class AdvancedRTFEditor
         '
         'NewToolStripMenuItem
         '
-        Me.NewToolStripMenuItem.Image = My.Resources.ToolbarIcons.page_green
+        Me.NewToolStripMenuItem.Image = My.Resources.ChequeResources.page_green
         Me.NewToolStripMenuItem.Name = "NewToolStripMenuItem"
         Me.NewToolStripMenuItem.Size = New System.Drawing.Size(146, 22)
         Me.NewToolStripMenuItem.Text = "New"
         '
         'SaveToolStripMenuItem
         '
-        Me.SaveToolStripMenuItem.Image = My.Resources.ToolbarIcons.page_save
+        Me.SaveToolStripMenuItem.Image = My.Resources.ChequeResources.page_save
         Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
         Me.SaveToolStripMenuItem.Size = New System.Drawing.Size(146, 22)
         Me.SaveToolStripMenuItem.Text = "Save"
         '
         'SaveAsToolStripMenuItem
         '
-        Me.SaveAsToolStripMenuItem.Image = My.Resources.ToolbarIcons.table_save
+        Me.SaveAsToolStripMenuItem.Image = My.Resources.ChequeResources.table_save
         Me.SaveAsToolStripMenuItem.Name = "SaveAsToolStripMenuItem"
         Me.SaveAsToolStripMenuItem.Size = New System.Drawing.Size(146, 22)
         Me.SaveAsToolStripMenuItem.Text = "Save As"
@@ -800,14 +800,14 @@ Partial Class AdvancedRTFEditor
         '
         'PrintPreviewToolStripMenuItem
         '
-        Me.PrintPreviewToolStripMenuItem.Image = My.Resources.ToolbarIcons.application_xp
+        Me.PrintPreviewToolStripMenuItem.Image = My.Resources.ChequeResources.application_xp
         Me.PrintPreviewToolStripMenuItem.Name = "PrintPreviewToolStripMenuItem"
         Me.PrintPreviewToolStripMenuItem.Size = New System.Drawing.Size(146, 22)
         Me.PrintPreviewToolStripMenuItem.Text = "Print Preview"
         '
         'PrintToolStripMenuItem
         '
-        Me.PrintToolStripMenuItem.Image = My.Resources.ToolbarIcons.printer
+        Me.PrintToolStripMenuItem.Image = My.Resources.ChequeResources.printer
         Me.PrintToolStripMenuItem.Name = "PrintToolStripMenuItem"
         Me.PrintToolStripMenuItem.Size = New System.Drawing.Size(146, 22)
         Me.PrintToolStripMenuItem.Text = "Print"
@@ -821,14 +821,14 @@ Partial Class AdvancedRTFEditor
         '
         'UndoToolStripMenuItem
         '
-        Me.UndoToolStripMenuItem.Image = My.Resources.ToolbarIcons.arrow_undo
+        Me.UndoToolStripMenuItem.Image = My.Resources.ChequeResources.arrow_undo
         Me.UndoToolStripMenuItem.Name = "UndoToolStripMenuItem"
         Me.UndoToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.UndoToolStripMenuItem.Text = "Undo"
         '
         'RedoToolStripMenuItem
         '
-        Me.RedoToolStripMenuItem.Image = My.Resources.ToolbarIcons.arrow_redo
+        Me.RedoToolStripMenuItem.Image = My.Resources.ChequeResources.arrow_redo
         Me.RedoToolStripMenuItem.Name = "RedoToolStripMenuItem"
         Me.RedoToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.RedoToolStripMenuItem.Text = "Redo"
@@ -840,21 +840,21 @@ Partial Class AdvancedRTFEditor
         '
         'CutToolStripMenuItem
         '
-        Me.CutToolStripMenuItem.Image = My.Resources.ToolbarIcons.cut
+        Me.CutToolStripMenuItem.Image = My.Resources.ChequeResources.cut
         Me.CutToolStripMenuItem.Name = "CutToolStripMenuItem"
         Me.CutToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.CutToolStripMenuItem.Text = "Cut"
         '
         'CopyToolStripMenuItem
         '
-        Me.CopyToolStripMenuItem.Image = My.Resources.ToolbarIcons.page_copy
+        Me.CopyToolStripMenuItem.Image = My.Resources.ChequeResources.page_copy
         Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
         Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.CopyToolStripMenuItem.Text = "Copy"
         '
         'PasteToolStripMenuItem
         '
-        Me.PasteToolStripMenuItem.Image = My.Resources.ToolbarIcons.page_paste
+        Me.PasteToolStripMenuItem.Image = My.Resources.ChequeResources.page_paste
         Me.PasteToolStripMenuItem.Name = "PasteToolStripMenuItem"
         Me.PasteToolStripMenuItem.Size = New System.Drawing.Size(124, 22)
         Me.PasteToolStripMenuItem.Text = "Paste"
@@ -958,28 +958,28 @@ Partial Class AdvancedRTFEditor
         '
         'AlignLeftToolStripMenuItem
         '
-        Me.AlignLeftToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_left
+        Me.AlignLeftToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_left
         Me.AlignLeftToolStripMenuItem.Name = "AlignLeftToolStripMenuItem"
         Me.AlignLeftToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.AlignLeftToolStripMenuItem.Text = "Align Left"
         '
         'AlignCenterToolStripMenuItem
         '
-        Me.AlignCenterToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_center
+        Me.AlignCenterToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_center
         Me.AlignCenterToolStripMenuItem.Name = "AlignCenterToolStripMenuItem"
         Me.AlignCenterToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.AlignCenterToolStripMenuItem.Text = "Center"
         '
         'AlignRightToolStripMenuItem
         '
-        Me.AlignRightToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_right
+        Me.AlignRightToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_right
         Me.AlignRightToolStripMenuItem.Name = "AlignRightToolStripMenuItem"
         Me.AlignRightToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.AlignRightToolStripMenuItem.Text = "Align Right"
         '
         'JustifyToolStripMenuItem
         '
-        Me.JustifyToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_align_justify
+        Me.JustifyToolStripMenuItem.Image = My.Resources.ChequeResources.text_align_justify
         Me.JustifyToolStripMenuItem.Name = "JustifyToolStripMenuItem"
         Me.JustifyToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.JustifyToolStripMenuItem.Text = "Justify"
@@ -991,14 +991,14 @@ Partial Class AdvancedRTFEditor
         '
         'IndentToolStripMenuItem
         '
-        Me.IndentToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_indent
+        Me.IndentToolStripMenuItem.Image = My.Resources.ChequeResources.text_indent
         Me.IndentToolStripMenuItem.Name = "IndentToolStripMenuItem"
         Me.IndentToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.IndentToolStripMenuItem.Text = "Indent"
         '
         'OutdentToolStripMenuItem
         '
-        Me.OutdentToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_indent_remove
+        Me.OutdentToolStripMenuItem.Image = My.Resources.ChequeResources.text_indent_remove
         Me.OutdentToolStripMenuItem.Name = "OutdentToolStripMenuItem"
         Me.OutdentToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.OutdentToolStripMenuItem.Text = "Outdent"
@@ -1010,14 +1010,14 @@ Partial Class AdvancedRTFEditor
         '
         'UppercaseToolStripMenuItem
         '
-        Me.UppercaseToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_uppercase
+        Me.UppercaseToolStripMenuItem.Image = My.Resources.ChequeResources.text_uppercase
         Me.UppercaseToolStripMenuItem.Name = "UppercaseToolStripMenuItem"
         Me.UppercaseToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.UppercaseToolStripMenuItem.Text = "Uppercase"
         '
         'LowercaseToolStripMenuItem
         '
-        Me.LowercaseToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_lowercase
+        Me.LowercaseToolStripMenuItem.Image = My.Resources.ChequeResources.text_lowercase
         Me.LowercaseToolStripMenuItem.Name = "LowercaseToolStripMenuItem"
         Me.LowercaseToolStripMenuItem.Size = New System.Drawing.Size(142, 22)
         Me.LowercaseToolStripMenuItem.Text = "Lowercase"
@@ -1029,7 +1029,7 @@ Partial Class AdvancedRTFEditor
         '
         'FontToolStripMenuItem1
         '
-        Me.FontToolStripMenuItem1.Image = My.Resources.ToolbarIcons.font
+        Me.FontToolStripMenuItem1.Image = My.Resources.ChequeResources.font
         Me.FontToolStripMenuItem1.Name = "FontToolStripMenuItem1"
         Me.FontToolStripMenuItem1.Size = New System.Drawing.Size(142, 22)
         Me.FontToolStripMenuItem1.Text = "Font"
@@ -1147,14 +1147,14 @@ Partial Class AdvancedRTFEditor
         '
         'ImageToolStripMenuItem
         '
-        Me.ImageToolStripMenuItem.Image = My.Resources.ToolbarIcons.image
+        Me.ImageToolStripMenuItem.Image = My.Resources.ChequeResources.image
         Me.ImageToolStripMenuItem.Name = "ImageToolStripMenuItem"
         Me.ImageToolStripMenuItem.Size = New System.Drawing.Size(139, 22)
         Me.ImageToolStripMenuItem.Text = "Image"
         '
         'TableToolStripMenuItem1
         '
-        Me.TableToolStripMenuItem1.Image = My.Resources.ToolbarIcons.table
+        Me.TableToolStripMenuItem1.Image = My.Resources.ChequeResources.table
         Me.TableToolStripMenuItem1.Name = "TableToolStripMenuItem1"
         Me.TableToolStripMenuItem1.Size = New System.Drawing.Size(139, 22)
         Me.TableToolStripMenuItem1.Text = "Table"
@@ -1166,14 +1166,14 @@ Partial Class AdvancedRTFEditor
         '
         'BulletListToolStripMenuItem
         '
-        Me.BulletListToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_list_bullets
+        Me.BulletListToolStripMenuItem.Image = My.Resources.ChequeResources.text_list_bullets
         Me.BulletListToolStripMenuItem.Name = "BulletListToolStripMenuItem"
         Me.BulletListToolStripMenuItem.Size = New System.Drawing.Size(139, 22)
         Me.BulletListToolStripMenuItem.Text = "Bullet List"
         '
         'NumberListToolStripMenuItem
         '
-        Me.NumberListToolStripMenuItem.Image = My.Resources.ToolbarIcons.text_list_numbers
+        Me.NumberListToolStripMenuItem.Image = My.Resources.ChequeResources.text_list_numbers
         Me.NumberListToolStripMenuItem.Name = "NumberListToolStripMenuItem"
         Me.NumberListToolStripMenuItem.Size = New System.Drawing.Size(139, 22)
         Me.NumberListToolStripMenuItem.Text = "Number List"
@@ -1283,7 +1283,7 @@ Partial Class AdvancedRTFEditor
         'ToolStripButton3
         '
         Me.ToolStripButton3.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton3.Image = My.Resources.ToolbarIcons.find
+        Me.ToolStripButton3.Image = My.Resources.ChequeResources.find
         Me.ToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton3.Name = "ToolStripButton3"
         Me.ToolStripButton3.Size = New System.Drawing.Size(23, 22)
@@ -1292,7 +1292,7 @@ Partial Class AdvancedRTFEditor
         'ToolStripButton4
         '
         Me.ToolStripButton4.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton4.Image = My.Resources.ToolbarIcons.book_next
+        Me.ToolStripButton4.Image = My.Resources.ChequeResources.book_next
         Me.ToolStripButton4.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton4.Name = "ToolStripButton4"
         Me.ToolStripButton4.Size = New System.Drawing.Size(23, 22)
@@ -1301,7 +1301,7 @@ Partial Class AdvancedRTFEditor
         'ToolStripButton1
         '
         Me.ToolStripButton1.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton1.Image = My.Resources.ToolbarIcons.delete
+        Me.ToolStripButton1.Image = My.Resources.ChequeResources.delete
         Me.ToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ToolStripButton1.Name = "ToolStripButton1"
         Me.ToolStripButton1.Size = New System.Drawing.Size(23, 22)

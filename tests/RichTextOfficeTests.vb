@@ -1,0 +1,45 @@
+Imports System.ComponentModel
+Imports RichText.Office
+
+''' <summary>
+''' 001: the editor behind its licence check, and the table dialog driven through its own controls.
+''' </summary>
+Public Class RichTextOfficeTests
+
+    <Fact>
+    Public Sub EditorEndsInTheLicenceRefusal()
+        Dim ex = Assert.Throws(Of TypeInitializationException)(Function() New AdvancedRTFEditor())
+        Assert.IsType(Of LicenseException)(ex.InnerException)
+    End Sub
+
+    <Fact>
+    Public Sub TableDialogBuildsTheTableOnOK()
+        OnUi(Sub()
+                 Using dialog As New TableDialog()
+                     dialog.Show()
+                     dialog.txtColumns.Text = "2"
+                     dialog.ResultGrid.Item(1, 1).Value = 2
+                     dialog.txtRows.Text = "3"
+                     dialog.btnOK.PerformClick()
+                     Assert.Equal(DialogResult.OK, dialog.DialogResult)
+                     Assert.Equal("\trrh400\trowd\cellx1000\cellx3000\row\trowd\cellx1000\cellx3000\row\trowd\cellx1000\cellx3000\row\pard\par ", dialog.Table)
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TableDialogCancelAndNonNumericColumns()
+        OnUi(Sub()
+                 Using dialog As New TableDialog()
+                     dialog.Show()
+                     dialog.txtColumns.Text = "2"
+                     Assert.Equal(2, dialog.ResultGrid.RowCount)
+                     dialog.txtColumns.Text = "two"
+                     Assert.Equal(0, dialog.ResultGrid.RowCount)
+                     dialog.btnCancel.PerformClick()
+                     Assert.Equal(DialogResult.Cancel, dialog.DialogResult)
+                     Assert.Equal("", dialog.Table)
+                 End Using
+             End Sub)
+    End Sub
+End Class
