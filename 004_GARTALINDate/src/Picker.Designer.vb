@@ -1,35 +1,35 @@
 Partial Class Picker
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents DayButton14 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton15 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton16 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton17 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton18 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton19 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton20 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton21 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton22 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton23 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton24 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton25 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton26 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton27 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton28 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton29 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton30 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton31 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton32 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton33 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton34 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton35 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton36 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton37 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton38 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton39 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton40 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton41 As GARTALIN.Windows.Forms.CButton
-    Friend WithEvents DayButton42 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay14 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay15 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay16 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay17 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay18 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay19 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay20 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay21 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay22 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay23 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay24 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay25 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay26 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay27 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay28 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay29 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay30 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay31 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay32 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay33 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay34 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay35 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay36 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay37 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay38 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay39 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay40 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay41 As GARTALIN.Windows.Forms.CButton
+    Friend WithEvents lnkDay42 As GARTALIN.Windows.Forms.CButton
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents tblToday As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents DMonth As GARTALIN.Windows.Forms.CButton

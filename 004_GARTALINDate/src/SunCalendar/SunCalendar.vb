@@ -542,7 +542,7 @@ Namespace SunCalendar
         ' box and returns "".
         ok = IsDate(mdate)
         If ok = True Then
-            dif = DateDiff(DateInterval.Day, "1/1", mdate)
+            dif = DateDiff(DateInterval.Day, CDate("1/1"), CDate(mdate))
             k = 4
             c = 0
             ' Each pass removes a 365-day year, and every fourth pass removes one extra day
@@ -638,7 +638,7 @@ Namespace SunCalendar
         ' Same steps and the same yyyy/mm/dd output as Miladi2Shamsi.
         ok = IsDate(mdate)
         If ok = True Then
-            dif = DateDiff(DateInterval.Day, "1/1", mdate)
+            dif = DateDiff(DateInterval.Day, CDate("1/1"), CDate(mdate))
             k = 4
             c = 0
             While dif >= 365
@@ -1022,7 +1022,7 @@ Namespace SunCalendar
         md = 0 : mmd = "" : dd = ""
         ' Today's date goes through the same split as Miladi2Shamsi. Both listed formats pass
         ' through ShamsiForamt, which also overwrites the module fields y, md and d.
-        md = DateDiff(DateInterval.Day, "1/1", System.DateTime.Now.ToString())
+        md = DateDiff(DateInterval.Day, CDate("1/1"), CDate(System.DateTime.Now.ToString()))
         k = 4
         year = 0
         While md >= 365
