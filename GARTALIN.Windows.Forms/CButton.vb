@@ -43,10 +43,16 @@ Public Class CButton
         End Set
     End Property
 
+    Private _clickPoint As Point
+
+    Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+        _clickPoint = e.Location
+        MyBase.OnMouseUp(e)
+    End Sub
+
     Protected Overrides Sub OnClick(e As EventArgs)
         MyBase.OnClick(e)
-        Dim pt As Point = PointToClient(MousePosition)
-        RaiseEvent ClickButtonArea(Me, New MouseEventArgs(MouseButtons.Left, 1, pt.X, pt.Y, 0))
+        RaiseEvent ClickButtonArea(Me, New MouseEventArgs(MouseButtons.Left, 1, _clickPoint.X, _clickPoint.Y, 0))
     End Sub
 End Class
 

@@ -2,8 +2,8 @@ Imports GARTALIN.Date
 Imports PopupControl
 
 ''' <summary>
-''' A host program of the date library: one Calendar conversion, then a Picker (Gregorian) in a
-''' popup; it prints what each call gave, and the date chosen in the popup. It closes when the
+''' A host program of the date library: a MonthViewCAL on the form, one Calendar conversion, then
+''' a Picker (Gregorian) in a popup; it prints what each call gave, and the date chosen in the popup. It closes when the
 ''' popup closes, or when the picker can't be shown.
 ''' </summary>
 Public Class DateHost
@@ -13,6 +13,12 @@ Public Class DateHost
         If TypeOf ex Is TypeInitializationException Then ex = ex.InnerException
         Return ex.GetType().Name & ": " & ex.Message
     End Function
+
+    Public Sub New()
+        ' What the controls throw while they are shown (their Load) comes here.
+        AddHandler Application.ThreadException, Sub(sender, e) Console.WriteLine("Shown with an error: " & Describe(e.Exception))
+        Controls.Add(New MonthViewCAL With {.Dock = DockStyle.Fill})
+    End Sub
 
     Private Sub DateHost_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Text = "GARTALIN.Date example"

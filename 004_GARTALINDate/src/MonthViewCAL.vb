@@ -131,6 +131,32 @@ Partial Public Class MonthViewCAL
     Private _baseFont As Font
     Private _dayClickHandler As DayClickEventHandler
 
+    ''' <summary>
+    ''' Sets the cultures, the Persian calendar, the fonts and the week (Saturday first, Friday the
+    ''' holiday), then writes the weekday headers and today's button. The month is shown on Load.
+    ''' </summary>
+    Public Sub New()
+        _gregorianCulture = New CultureInfo("en-US")
+        _hijriCulture = New CultureInfo("ar-SA")
+        Shamsi_M_Culture = _hijriCulture
+        _alternateCulture = New CultureInfo("fa-IR")
+        _persianCalendar = New PersianCalendar()
+        InitializeComponent()
+        _titleFont = Font
+        _dayFont = Font
+        _baseDayFont = Font
+        _eventFont = Font
+        _holidayFont = Font
+        _todayFont = Font
+        _selectedFont = Font
+        _baseFont = Font
+        _firstWeekDay = WeekDayGregorian.Saturday
+        _weekendStart = WeekDayGregorian.Friday
+        _weekendEnd = WeekDayGregorian.None
+        RenderWeekHeaders()
+        UpdateTodayButton()
+    End Sub
+
     'UserControl overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -170,7 +196,7 @@ Partial Public Class MonthViewCAL
 
 #Region "Events"
 
-    Private Sub HandleLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadCalendarFields()
         ToggleConversionsRow()
         ToggleEventsRow()
@@ -2059,18 +2085,18 @@ Partial Public Class MonthViewCAL
 
     Private Sub LoadCalendarFields()
         _displayYear = 0
-        ' This field receives today's Gregorian day of month ("dd"), not a month. _hijriYear
-        ' likewise receives the Hijri day of month.
-        _displayMonth = CInt(DateTime.Now.ToString("dd", _gregorianCulture.DateTimeFormat))
+        ' _displayMonth receives today's Gregorian month and _hijriYear the Hijri month; the paging
+        ' and title handlers read them as the months of _gregorianMonth and _hijriMonth.
+        _displayMonth = CInt(DateTime.Now.ToString("MM", _gregorianCulture.DateTimeFormat))
         ' Hijri values are taken after shifting today by _hijriDayOffset days. An offset of 1 on
         ' the last day of a Hijri month yields day 1 of the next month, so the month below can
         ' change too.
-        _hijriYear = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("dd", _hijriCulture.DateTimeFormat))
+        _hijriYear = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("MM", _hijriCulture.DateTimeFormat))
         _firstDayIndex = _persianCalendar.GetMonth(DateTime.Now)
-        _gregorianMonth = CInt(DateTime.Now.ToString("MM", _gregorianCulture.DateTimeFormat))
-        _hijriMonth = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("MM", _hijriCulture.DateTimeFormat))
+        _gregorianMonth = CInt(DateTime.Now.ToString("yyyy", _gregorianCulture.DateTimeFormat))
+        _hijriMonth = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("yyyy", _hijriCulture.DateTimeFormat))
         ' _firstDayIndex holds the Persian month and _columnCount the Persian year. ShowMonth gets
-        ' (month, day) for Gregorian and Hijri but (year, month) for Jalali.
+        ' (year, month) in every style.
         _columnCount = _persianCalendar.GetYear(DateTime.Now)
         If (CalenderType = CalendarStyle.Gregorian) Then
 
@@ -2223,34 +2249,24 @@ Partial Public Class MonthViewCAL
     End Sub
 
     ''' <summary>
-    ''' Matches exact, case-sensitive English short or full month names. Any other input returns 0,
-    ''' the Integer default.
+    ''' Matches exact, case-sensitive English short or full weekday names, Saturday = 1 to Friday =
+    ''' 7 as in WeekDayGregorian. Any other input returns 0, the Integer default.
     ''' </summary>
     Private Function ParseNameToIndex(ByVal mn As String) As Integer
-        If mn = "Jan" Or mn = "January" Then
+        If mn = "Sat" Or mn = "Saturday" Then
             Return 1
-        ElseIf mn = "Feb" Or mn = "February" Then
+        ElseIf mn = "Sun" Or mn = "Sunday" Then
             Return 2
-        ElseIf mn = "Mar" Or mn = "March" Then
+        ElseIf mn = "Mon" Or mn = "Monday" Then
             Return 3
-        ElseIf mn = "Apr" Or mn = "April" Then
+        ElseIf mn = "Tue" Or mn = "Tuesday" Then
             Return 4
-        ElseIf mn = "May" Or mn = "May" Then
+        ElseIf mn = "Wed" Or mn = "Wednesday" Then
             Return 5
-        ElseIf mn = "Jun" Or mn = "June" Then
+        ElseIf mn = "Thu" Or mn = "Thursday" Then
             Return 6
-        ElseIf mn = "Jul" Or mn = "July" Then
+        ElseIf mn = "Fri" Or mn = "Friday" Then
             Return 7
-        ElseIf mn = "Aug" Or mn = "August" Then
-            Return 8
-        ElseIf mn = "Sep" Or mn = "September" Then
-            Return 9
-        ElseIf mn = "Oct" Or mn = "October" Then
-            Return 10
-        ElseIf mn = "Nov" Or mn = "November" Then
-            Return 11
-        ElseIf mn = "Dec" Or mn = "December" Then
-            Return 12
         End If
     End Function
 
