@@ -30,14 +30,18 @@ Public Class DateHost
 
         Try
             Dim datePicker As New Picker()
-            datePicker.CalenderType = Picker.CalendarStyle.Gregorian
             AddHandler datePicker.DayClick, Sub(day, args) Console.WriteLine("DayClick on " & CStr(day.Tag))
-            Dim popup As New Popup(datePicker)
+            Dim popup As New Popup(datePicker) With {.Location = New System.Drawing.Point(Right + 10, Top)}
             AddHandler popup.FormClosed, Sub()
                                              Console.WriteLine("Chosen date: " & datePicker.SelectedDate & " (Gregorian " & datePicker.GregDate.ToString("yyyy-MM-dd") & ")")
                                              Close()
                                          End Sub
             popup.Show(Me)
+            Try
+                datePicker.CalenderType = Picker.CalendarStyle.Gregorian
+            Catch ex As InvalidOperationException
+                Console.WriteLine("Picker, Gregorian: " & Describe(ex))
+            End Try
             Console.WriteLine("The picker is shown; click a day.")
         Catch ex As Exception
             Console.WriteLine("Picker: " & Describe(ex))

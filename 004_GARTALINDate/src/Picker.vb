@@ -127,6 +127,31 @@ Partial Public Class Picker
 
 #Region "Designer Generated Code"
     ''' <summary>
+    ''' Sets the cultures, the Persian calendar, the fonts and the week (Saturday first, Friday the
+    ''' holiday), then writes the weekday headers and today's button. A month is shown once
+    ''' CalenderType is set.
+    ''' </summary>
+    Public Sub New()
+        _displayCulture = New CultureInfo("en-US")
+        _hijriCulture = New CultureInfo("ar-SA")
+        _jalaliCulture = New CultureInfo("fa-IR")
+        _persianCalendar = New PersianCalendar()
+        InitializeComponent()
+        _titleFont = Font
+        _dayFont = Font
+        _weekDayFont = Font
+        _headerFont = Font
+        _todayFont = Font
+        _selectedFont = Font
+        _holidayFont = Font
+        _firstWeekDay = WeekDayGregorian.Saturday
+        _startWeekDay = WeekDayGregorian.Friday
+        _endWeekDay = WeekDayGregorian.None
+        UpdateWeekHeader()
+        UpdateTodayButton()
+    End Sub
+
+    ''' <summary>
     ''' Disposes designer components and then the base control. DebuggerNonUserCode makes the
     ''' debugger treat this method as non-user code, so "Just My Code" steps over it.
     ''' </summary>
@@ -330,6 +355,8 @@ Partial Public Class Picker
             pDate = sntDate.Split("/"c)
             _gregorianDate = SunCalendar.SunCalendar.Shamsi2MiladiD(buttonText)
         End If
+
+        RaiseEvent DayClick(sender, es)
 
         ' The control must be hosted directly in a Popup, because the parent is converted to
         ' that type here.
@@ -648,9 +675,9 @@ Partial Public Class Picker
     Private Sub OnDayClick(ByVal sender As Object, ByVal e As EventArgs) Handles DToday.Click
         _monthIndex = 0
         InitializeToday()
-        ' CalendarType is read late-bound, so sender must expose that member. The format is stored
-        ' before DayClick is raised so handlers already see it.
-        _dateFormat = CStr(sender.CalendarType)
+        ' The today button's Tag holds today's date. It is stored before DayClick is raised so
+        ' handlers already see it.
+        _dateFormat = CStr(sender.Tag)
         RaiseEvent DayClick(sender, e)
     End Sub
 
@@ -1074,7 +1101,7 @@ Partial Public Class Picker
 
         ElseIf CalenderType = CalendarStyle.Hijri Then
 
-            Dim hc As New System.Globalization.HijriCalendar
+            Dim hc As System.Globalization.Calendar = _hijriCulture.Calendar
             Dim HDate As New Date(Year1, Month1, 1, hc)
 
             ' The weekday is read from the first day shifted back by _dayOffset, the same
@@ -1605,33 +1632,34 @@ Partial Public Class Picker
     End Sub
 
     ''' <summary>
-    ''' Any name not listed returns 0.
+    ''' Reads a Persian or English short weekday name as Saturday = 1 to Friday = 7, the numbering of
+    ''' WeekDayGregorian. Any name not listed returns 0.
     ''' </summary>
     Private Function ParseWeekdayName(ByVal M As String) As Integer
 
         Select Case M
-            Case "تیر", "Tir"
+            Case "شنبه", "Sat"
 
                 Return 1
-            Case "مرداد", "Mordad"
+            Case "یکشنبه", "Sun"
 
                 Return 2
-            Case "اسفند", "Esfand"
+            Case "دوشنبه", "Mon"
 
                 Return 3
-            Case "مهر", "Mehr"
+            Case "سه‌شنبه", "Tue"
 
                 Return 4
 
-            Case "اسفند", "Day"
+            Case "چهارشنبه", "Wed"
 
                 Return 5
 
-            Case "Oct", "October"
+            Case "پنجشنبه", "Thu"
 
                 Return 6
 
-            Case "Nov", "November"
+            Case "جمعه", "Fri"
 
                 Return 7
 
@@ -1643,7 +1671,7 @@ Partial Public Class Picker
 
     ''' <summary>
     ''' Shifts year oy and month cm by nm months; writes the result back through both ByRef
-    ''' arguments and also returns it as "Year, Month". For example, 2020 month 11 plus 14 gives
+    ''' arguments and also returns it as "Year/Month". For example, 2020 month 11 plus 14 gives
     ''' 2022 month 1.
     ''' </summary>
     Private Function AddMonthsToDate(ByRef oy As Integer, ByRef cm As Integer, ByVal nm As Integer) As String
@@ -1708,7 +1736,7 @@ Partial Public Class Picker
         oy = Year
         cm = Month
 
-        Return Year & ", " & Month
+        Return Year & "/" & Month
     End Function
 
     ''' <summary>
