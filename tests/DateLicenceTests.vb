@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports GARTALIN.Date
 
 ''' <summary>
@@ -6,29 +5,24 @@ Imports GARTALIN.Date
 ''' </summary>
 Public Class DateLicenceTests
 
-    Private Shared Sub AssertRefused(use As Action)
-        Dim ex = Assert.Throws(Of TypeInitializationException)(use)
-        Assert.IsType(Of LicenseException)(ex.InnerException)
-    End Sub
-
     <Fact>
     Public Sub CalendarIsRefused()
-        AssertRefused(Sub() Call New Calendar().GregorianToJalali("2024/02/14"))
+        AssertLicenceRefused(Sub() Call New Calendar().GregorianToJalali("2024/02/14"))
     End Sub
 
     <Fact>
     Public Sub SunCalendarIsRefused()
-        AssertRefused(Sub() SunCalendar.SunCalendar.IsShamsi("1402/11/25"))
+        AssertLicenceRefused(Sub() SunCalendar.SunCalendar.IsShamsi("1402/11/25"))
     End Sub
 
     <Fact>
     Public Sub SunCalendarNowIsRefused()
-        AssertRefused(Sub() Call SunCalendar.Now.Current.ShortDate.ToString())
+        AssertLicenceRefused(Sub() Call SunCalendar.Now.Current.ShortDate.ToString())
     End Sub
 
     <Fact>
     Public Sub CalendarViewIsRefused()
-        OnUi(Sub() AssertRefused(Sub()
+        OnUi(Sub() AssertLicenceRefused(Sub()
                                        Dim view As New CalendarView()
                                    End Sub))
     End Sub

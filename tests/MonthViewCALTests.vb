@@ -57,8 +57,7 @@ Public Class MonthViewCALTests
                          For year As Integer = DateTime.Now.Year To 2025 Step -1
                              view.GlassButton3.PerformClick()
                          Next
-                         Dim refusal = Assert.Throws(Of TypeInitializationException)(Sub() view.MonthButton2.PerformClick())
-                         Assert.IsType(Of LicenseException)(refusal.InnerException)
+                         AssertLicenceRefused(Sub() view.MonthButton2.PerformClick())
                          ' 2024/02/01 is a Thursday: column 6 when the week starts on Saturday.
                          Assert.All(Enumerable.Range(1, 5), Sub(i) Assert.Equal("", Cell(view, i).Text))
                          Assert.Equal("01", Cell(view, 6).Text)

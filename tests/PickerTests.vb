@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Globalization
 Imports GARTALIN.Date
 Imports PopupControl
@@ -85,8 +84,7 @@ Public Class PickerTests
     Public Sub JalaliEndsInTheLicenceRefusal()
         OnUi(Sub()
                  Dim view As New Picker()
-                 Dim refusal = Assert.Throws(Of TypeInitializationException)(Sub() view.CalenderType = Picker.CalendarStyle.Jalali)
-                 Assert.IsType(Of LicenseException)(refusal.InnerException)
+                 AssertLicenceRefused(Sub() view.CalenderType = Picker.CalendarStyle.Jalali)
              End Sub)
     End Sub
 End Class

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports RichText.Office
 
 ''' <summary>
@@ -8,8 +7,9 @@ Public Class RichTextOfficeTests
 
     <Fact>
     Public Sub EditorEndsInTheLicenceRefusal()
-        Dim ex = Assert.Throws(Of TypeInitializationException)(Function() New AdvancedRTFEditor())
-        Assert.IsType(Of LicenseException)(ex.InnerException)
+        AssertLicenceRefused(Sub()
+                                 Dim editor As New AdvancedRTFEditor()
+                             End Sub)
     End Sub
 
     <Fact>

@@ -88,6 +88,12 @@ Module Ui
         Return opened
     End Function
 
+    ''' <summary>Asserts that use ends in the licence refusal: a LicenseException inside a TypeInitializationException.</summary>
+    Sub AssertLicenceRefused(use As Action)
+        Dim ex = Assert.Throws(Of TypeInitializationException)(use)
+        Assert.IsType(Of System.ComponentModel.LicenseException)(ex.InnerException)
+    End Sub
+
     Private Sub AnswerDialog(dialog As Form, fileName As String)
         Dim all = AllControls(dialog)
         If fileName Is Nothing Then
