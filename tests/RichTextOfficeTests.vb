@@ -17,12 +17,15 @@ Public Class RichTextOfficeTests
         OnUi(Sub()
                  Using dialog As New TableDialog()
                      dialog.Show()
-                     dialog.txtColumns.Text = "2"
+                     ' As the user sees them: the rows box first, then the box beside the "Column" label.
+                     Dim boxes = dialog.Controls.OfType(Of TextBox).OrderBy(Function(t) t.Left).ToArray()
+                     boxes(1).Text = "2"
                      dialog.ResultGrid.Item(1, 1).Value = 2
-                     dialog.txtRows.Text = "3"
+                     boxes(0).Text = "3"
                      dialog.btnOK.PerformClick()
                      Assert.Equal(DialogResult.OK, dialog.DialogResult)
-                     Assert.Equal("\trrh400\trowd\cellx1000\cellx3000\row\trowd\cellx1000\cellx3000\row\trowd\cellx1000\cellx3000\row\pard\par ", dialog.Table)
+                     Dim row = "\trowd\trrh400\cellx1000\cellx3000\intbl\cell\cell\row"
+                     Assert.Equal(row & row & row & "\pard\par ", dialog.Table)
                  End Using
              End Sub)
     End Sub

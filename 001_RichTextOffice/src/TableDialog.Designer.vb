@@ -88,17 +88,17 @@ Partial Class TableDialog
         '
         'txtRows
         '
-        Me.txtRows.Location = New System.Drawing.Point(168, 12)
+        Me.txtRows.Location = New System.Drawing.Point(69, 12)
         Me.txtRows.Name = "txtRows"
-        Me.txtRows.Size = New System.Drawing.Size(71, 21)
+        Me.txtRows.Size = New System.Drawing.Size(50, 21)
         Me.txtRows.TabIndex = 6
         Me.txtRows.Text = "5"
         '
         'txtColumns
         '
-        Me.txtColumns.Location = New System.Drawing.Point(69, 12)
+        Me.txtColumns.Location = New System.Drawing.Point(168, 12)
         Me.txtColumns.Name = "txtColumns"
-        Me.txtColumns.Size = New System.Drawing.Size(50, 21)
+        Me.txtColumns.Size = New System.Drawing.Size(71, 21)
         Me.txtColumns.TabIndex = 7
         Me.txtColumns.Text = "5"
         '

@@ -38,10 +38,9 @@ Friend Class TableDialog
     End Sub
     Private Sub creTable()
         Dim sb As New System.Text.StringBuilder
-        sb.Append("\trrh400")
         Dim VmWidth As Integer
         For i As Integer = 0 To Val((txtRows.Text)) - 1
-            sb.Append("\trowd")
+            sb.Append("\trowd\trrh400")
             ' Reset for each table row so every row starts at the left edge.
             VmWidth = 0
             For ii As Integer = 0 To ResultGrid.RowCount - 1
@@ -49,6 +48,10 @@ Friend Class TableDialog
                 ' and 2 give \cellx1000 and \cellx3000.
                 VmWidth += ResultGrid.Item(1, ii).Value * 1000
                 sb.Append(String.Format("\cellx{0}", VmWidth))
+            Next
+            sb.Append("\intbl")
+            For ii As Integer = 0 To ResultGrid.RowCount - 1
+                sb.Append("\cell")
             Next
             sb.Append("\row")
         Next
