@@ -108,6 +108,13 @@ Public Class ProductsDatabaseToolsTests
                  f.txtpPath.Text = tree
                  f.txtbPath.Text = backup
                  Assert.Equal({"Operation Successfully Finished"}, Answering(Sub() f.CButton1.PerformClick()))
+
+                 ' The fourth product looks for its own program, not for Ultimate's beside it.
+                 File.WriteAllText(Path.Combine(tree, "MZ", "MZ Cheque Print Ultimate.exe"), "exe")
+                 File.WriteAllText(backup, "another backup")
+                 f.ComboBox1.SelectedIndex = 3
+                 f.TabControl1.SelectedIndex = 2
+                 Assert.Equal({"MZ Cheque Print Ultimate Network was not found at the selected path."}, Answering(Sub() f.CButton1.PerformClick()))
              End Sub)
         Assert.Equal("the backed up database", File.ReadAllText(Path.Combine(tree, "MZ", "DB", "Data.db")))
     End Sub

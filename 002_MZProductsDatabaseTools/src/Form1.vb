@@ -203,7 +203,7 @@ Public Class Form1
                 Case 3
                     Dim x = FileIO.FileSystem.GetFiles(txtpPath.Text, FileIO.SearchOption.SearchAllSubDirectories)
                     For i As Integer = 0 To x.Count - 1
-                        If x(i).Contains("MZ Cheque Print Ultimate.exe") Then
+                        If x(i).Contains("MZ Cheque Print Ultimate Network.exe") Then
                             For ii As Integer = 0 To x.Count - 1
                                 If x(ii).EndsWith("Data.db") Then
                                     Copy(txtbPath.Text, x(ii), ProgressBar2)
@@ -214,7 +214,7 @@ Public Class Form1
                             Exit Select
                         End If
                     Next
-                    ShowMessage(Me, "MZ Cheque Print Ultimate was not found at the selected path.")
+                    ShowMessage(Me, "MZ Cheque Print Ultimate Network was not found at the selected path.")
                 Case 4
 
 
@@ -249,7 +249,7 @@ Public Class Form1
     Private Sub txtpPath_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtpPath.btn2Click
         Dim OpenFolder As New FolderBrowserDialog()
         With OpenFolder
-            If txtFrom.Text.Trim <> "" Then
+            If txtpPath.Text.Trim <> "" Then
                 .SelectedPath = txtpPath.Text
             End If
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -296,14 +296,15 @@ Public Class Form1
                 ' This connects to master with Windows authentication, so the Windows account
                 ' running this tool needs backup rights on the server.
                 Dim cnString = "Data Source=" & cbServerNames.Text & ";Database=Master;integrated security=SSPI;"
-                Dim cn As New Data.SqlClient.SqlConnection(cnString)
-                cn.Open()
-                ' The backup file is written by the server process, so the path must be valid and
-                ' writable on the server host.
-                Dim cmd As New Data.SqlClient.SqlCommand("backup database @dbName to disk=@diskPath", cn)
-                cmd.Parameters.AddWithValue("@dbName", txtDataBaseName.Text)
-                cmd.Parameters.AddWithValue("@diskPath", txtbackTo.Text)
-                cmd.ExecuteNonQuery()
+                Using cn As New Data.SqlClient.SqlConnection(cnString)
+                    cn.Open()
+                    ' The backup file is written by the server process, so the path must be valid and
+                    ' writable on the server host.
+                    Dim cmd As New Data.SqlClient.SqlCommand("backup database @dbName to disk=@diskPath", cn)
+                    cmd.Parameters.AddWithValue("@dbName", txtDataBaseName.Text)
+                    cmd.Parameters.AddWithValue("@diskPath", txtbackTo.Text)
+                    cmd.ExecuteNonQuery()
+                End Using
                 ShowMessage(Me, "DataBase successfully backed up.", "Backup Finished")
             Catch ex As Exception
                 MsgBox(ex.Message)
@@ -328,27 +329,31 @@ Public Class Form1
             OpenFile.Filter = "Backup File (*.bak)|*.bak"
             If OpenFile.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Dim cnString As String = "Data Source=" & cbServerNames1.Text & ";Database=Master;integrated security=SSPI;"
-                Dim cn As New Data.SqlClient.SqlConnection(cnString)
-                cn.Open()
-                ' ALTER DATABASE takes no variable for the database name, so the name is
-                ' bracket-quoted with any closing bracket doubled; for example, my]db becomes
-                ' [my]]db].
-                Dim quotedName As String = "[" & TextBoxControl3.Text.Replace("]", "]]") & "]"
-                ' The database goes offline before the restore and back online after it. If the
-                ' restore throws, the catch only shows the message and the database stays offline.
-                ' WITH NO_WAIT makes the statement fail at once rather than wait when it cannot
-                ' take the database offline immediately.
-                Dim cm As New Data.SqlClient.SqlCommand("ALTER DATABASE " & quotedName & " SET Offline WITH NO_WAIT", cn)
-                cm.ExecuteNonQuery()
-                ' RESTORE, like BACKUP, accepts variables for the database name and disk path, so
-                ' both are sent as parameters. The path is resolved on the SQL Server machine, not
-                ' on this one.
-                Dim cmd As New Data.SqlClient.SqlCommand("restore database @dbName from disk=@diskPath", cn)
-                cmd.Parameters.AddWithValue("@dbName", TextBoxControl3.Text)
-                cmd.Parameters.AddWithValue("@diskPath", TextBoxControl2.Text)
-                cmd.ExecuteNonQuery()
-                Dim cmm As New Data.SqlClient.SqlCommand("ALTER DATABASE " & quotedName & " SET Online", cn)
-                cmm.ExecuteNonQuery()
+                Using cn As New Data.SqlClient.SqlConnection(cnString)
+                    cn.Open()
+                    ' ALTER DATABASE takes no variable for the database name, so the name is
+                    ' bracket-quoted with any closing bracket doubled; for example, my]db becomes
+                    ' [my]]db].
+                    Dim quotedName As String = "[" & TextBoxControl3.Text.Replace("]", "]]") & "]"
+                    ' The database goes offline before the restore and back online after it, also
+                    ' when the restore throws; the catch then shows the message.
+                    ' WITH NO_WAIT makes the statement fail at once rather than wait when it cannot
+                    ' take the database offline immediately.
+                    Dim cm As New Data.SqlClient.SqlCommand("ALTER DATABASE " & quotedName & " SET Offline WITH NO_WAIT", cn)
+                    cm.ExecuteNonQuery()
+                    Try
+                        ' RESTORE, like BACKUP, accepts variables for the database name and disk path, so
+                        ' both are sent as parameters. The path is resolved on the SQL Server machine, not
+                        ' on this one.
+                        Dim cmd As New Data.SqlClient.SqlCommand("restore database @dbName from disk=@diskPath", cn)
+                        cmd.Parameters.AddWithValue("@dbName", TextBoxControl3.Text)
+                        cmd.Parameters.AddWithValue("@diskPath", OpenFile.FileName)
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        Dim cmm As New Data.SqlClient.SqlCommand("ALTER DATABASE " & quotedName & " SET Online", cn)
+                        cmm.ExecuteNonQuery()
+                    End Try
+                End Using
                 ShowMessage(Me, "DataBase restores successfully.", "Restore Finished")
             End If
         Catch ex As Exception
