@@ -176,11 +176,11 @@ Imports System.Globalization
         Try
             Dim ResultDate As Date, BaseDate As DateTime = DateTime.ParseExact([Date], ValidFormats, JalaliCalInfo.DateTimeFormat, DateTimeStyles.AllowWhiteSpaces Or DateTimeStyles.AllowInnerWhite)
             Dim Dif As Double
-            ResultDate = DateTime.Parse("1377/01/01", New CultureInfo("fa-ir"))
+            ResultDate = #3/20/1952#
             Dif = Me.Shamsi2Day([Date])
             ResultDate = DateAdd(DateInterval.Day, Dif, ResultDate)
 
-            Return BaseDate.ToString("yyyy/MM/dd")
+            Return BaseDate.ToString("yyyy/MM/dd", GregorianCalInfo.DateTimeFormat)
 
         Catch ex As Exception
             Return ""
@@ -191,7 +191,7 @@ Imports System.Globalization
         Try
             Dim ResultDate As Date, BaseDate As DateTime = DateTime.ParseExact([Date], ValidFormats, JalaliCalInfo.DateTimeFormat, DateTimeStyles.AllowWhiteSpaces Or DateTimeStyles.AllowInnerWhite)
             Dim Dif As Double
-            ResultDate = DateTime.Parse("1377/01/01", New CultureInfo("fa-ir"))
+            ResultDate = #3/20/1952#
             Dif = Me.Shamsi2Day([Date])
             ResultDate = DateAdd(DateInterval.Day, Dif, ResultDate)
             If Me.Diff <> 0 Then
@@ -205,7 +205,7 @@ Imports System.Globalization
     End Function
     ''' <summary>
     ''' Expects fixed positions, "yyyy/MM/dd", and counts days from year 1331. For example,
-    ''' "1335/03/10" gives 1460 + 62 + 10 = 1532.
+    ''' "1335/03/10" gives 1460 + 62 + 10 = 1532. Day 0 of the count is 20 March 1952.
     ''' </summary>
     Public Function Shamsi2Day(ByVal shdate As String) As Long
         Dim d As Double

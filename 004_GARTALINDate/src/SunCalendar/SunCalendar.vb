@@ -84,11 +84,10 @@ Namespace SunCalendar
                         IsShamsi = False
                     End If
                 ElseIf Val(m) = 12 Then
-                    ' Month 12 accepts day 30 only when year - 1201 is a multiple of 4, because
-                    ' ret keeps the result of the last step the loop reaches. For 1403, 202 is not
-                    ' a multiple of 4, so only days 1–29 pass. This rule is separate from both
-                    ' IsKabiseh overloads.
-                    For i = 1201 To Val(y) Step 4
+                    ' Month 12 accepts day 30 only when year - 1331 is a multiple of 4, because
+                    ' ret keeps the result of the last step the loop reaches. This is the rule of
+                    ' the string IsKabiseh: 1399 and 1403 accept day 30, 1402 only days 1–29.
+                    For i = 1331 To Val(y) Step 4
                         If i = y Then
                             ret = True
                         Else
@@ -542,7 +541,8 @@ Namespace SunCalendar
         ' box and returns "".
         ok = IsDate(mdate)
         If ok = True Then
-            dif = DateDiff(DateInterval.Day, CDate("1/1"), CDate(mdate))
+            ' dif counts days from 20 March 1952, day 0 of the count (1331/01/01).
+            dif = DateDiff(DateInterval.Day, #3/20/1952#, CDate(mdate))
             k = 4
             c = 0
             ' Each pass removes a 365-day year, and every fourth pass removes one extra day
@@ -638,7 +638,7 @@ Namespace SunCalendar
         ' Same steps and the same yyyy/mm/dd output as Miladi2Shamsi.
         ok = IsDate(mdate)
         If ok = True Then
-            dif = DateDiff(DateInterval.Day, CDate("1/1"), CDate(mdate))
+            dif = DateDiff(DateInterval.Day, #3/20/1952#, CDate(mdate))
             k = 4
             c = 0
             While dif >= 365
@@ -710,7 +710,8 @@ Namespace SunCalendar
         Dim _date As String
         Dim strt As System.DateTime
         _date = ""
-        strt = System.DateTime.Parse("1/1", New CultureInfo("en-US"))
+        ' Day 0 of Shamsi2Day's count is 20 March 1952.
+        strt = System.DateTime.Parse("3/20/1952", New CultureInfo("en-US"))
         ' ToString("d") uses the current culture's short date pattern. Invalid input returns ""
         ' with no message.
         If IsShamsiStyle(shdate) Then
@@ -726,7 +727,7 @@ Namespace SunCalendar
         Dim dif As Double
         Dim _date As System.DateTime
         Dim strt As System.DateTime
-        strt = System.DateTime.Parse("1/1", New CultureInfo("en-US"))
+        strt = System.DateTime.Parse("3/20/1952", New CultureInfo("en-US"))
         ' Invalid input returns DateTime.MinValue rather than raising an error.
         If IsShamsiStyle(shdate) Then
             dif = Shamsi2Day(shdate)
@@ -1022,7 +1023,7 @@ Namespace SunCalendar
         md = 0 : mmd = "" : dd = ""
         ' Today's date goes through the same split as Miladi2Shamsi. Both listed formats pass
         ' through ShamsiForamt, which also overwrites the module fields y, md and d.
-        md = DateDiff(DateInterval.Day, CDate("1/1"), CDate(System.DateTime.Now.ToString()))
+        md = DateDiff(DateInterval.Day, #3/20/1952#, CDate(System.DateTime.Now.ToString()))
         k = 4
         year = 0
         While md >= 365
@@ -1307,9 +1308,8 @@ Namespace SunCalendar
                     Exit For
                 End If
             Next i
-            If b = True And d = True And ret = True Then
-                ' CDbl raises InvalidCastException when a field of the right width is not numeric,
-                ' e.g. "abcd/01/01".
+            ' A field of the right width that is not numeric, e.g. "abcd/01/01", gives False.
+            If b = True And d = True And ret = True AndAlso IsNumeric(y) AndAlso IsNumeric(m) AndAlso IsNumeric(dy) Then
                 If CDbl(y) >= 1331 And CDbl(m) >= 1 And CDbl(m) <= 12 And CDbl(dy) >= 1 And CDbl(dy) <= 31 Then
                     ok = True
                 End If

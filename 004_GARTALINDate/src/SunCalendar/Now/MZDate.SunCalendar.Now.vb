@@ -14,7 +14,7 @@ Namespace SunCalendar.Now
 #Region " Variables "
         ''' <summary>
         ''' The cu fields are shared by every caller of the module. Each ShortDate or LongDate read
-        ''' overwrites them, and DayOfYear and DayOfWeek use whatever the last read left.
+        ''' overwrites them, and so do DayOfYear and DayOfWeek before they use them.
         ''' </summary>
         Private monthDay(,) As Integer
         Private monthDayV(,) As Integer
@@ -287,9 +287,9 @@ Namespace SunCalendar.Now
                             valid = False
                         End If
                     ElseIf Val(monthChar) = 12 Then
-                        ' Month 12 allows day 30 only when the year is 1201 plus a multiple of
-                        ' four, for example 1401 = 1201 + 200.
-                        For yss = 1201 To Val(yearChar) Step 4
+                        ' Month 12 allows day 30 only when the year is 1331 plus a multiple of
+                        ' four, as in IsLeapPersian, for example 1399 = 1331 + 68.
+                        For yss = 1331 To Val(yearChar) Step 4
                             If yss = yearChar Then istLeap = True Else istLeap = False
                         Next yss
                         If Not istLeap Then
@@ -352,7 +352,7 @@ Namespace SunCalendar.Now
         Private Function MonthFirstDay(ByVal date_Cal As String) As String
             Dim firstDayM As String
             Dim dateS As String
-            dateS = Mid(date_Cal, 1, 8) & Convert.ToChar(1)
+            dateS = Mid(date_Cal, 1, 8) & "01"
             ' Results 1 to 7 are named through PersianWeekDay. Anything else, including the 0
             ' returned for a date that fails validation, gives an empty string.
             Select Case ChangeDateShamsiToSplit(dateS)
@@ -384,7 +384,7 @@ Namespace SunCalendar.Now
         Private Function MonthFirstDayNumerical(ByVal date_Cal As String) As String
             Dim firstDayMN As String
             Dim dateS As String
-            dateS = Mid(date_Cal, 1, 8) & Convert.ToChar(1)
+            dateS = Mid(date_Cal, 1, 8) & "01"
             Select Case ChangeDateShamsiToSplit(dateS)
                 Case 1
                     firstDayMN = 1
@@ -413,7 +413,7 @@ Namespace SunCalendar.Now
         Private Function CorresBCalendar(ByVal date_Cal As String) As String
             Dim firstDayM As String
             Dim dateS As String
-            dateS = Mid(date_Cal, 1, 5) & Convert.ToChar(1)
+            dateS = Mid(date_Cal, 1, 5) & "01/01"
             Select Case ChangeDateShamsiToSplit(dateS)
                 Case 1
                     firstDayM = PersianWeekDay.Sat.ToString()
@@ -489,11 +489,10 @@ Namespace SunCalendar.Now
         ''' <returns>روز سال</returns>
         Private Function ChangeDayOfYear() As Integer
 
-            ' The cu fields are set only by ChangeCurrentDate(String, DateFormatStyle). Before any
-            ' ShortDate or LongDate read they are 0, and cuMonth - 1 then indexes -1, which throws
-            ' IndexOutOfRangeException. Both rows of monthDayV agree up to column 11, so for
-            ' months 1 to 12 the leap test does not change the result. Month 7 day 10 gives 186 +
-            ' 10 = 196.
+            ' Today's date is read first, which sets the cu fields. Both rows of monthDayV agree up
+            ' to column 11, so for months 1 to 12 the leap test does not change the result. Month 7
+            ' day 10 gives 186 + 10 = 196.
+            ChangeCurrentDate(DateFormatStyle.ShortDateString)
             If IsLeapYear(cuYear) = True Then
                 Return monthDayV(1, cuMonth - 1) + cuDay
             Else
@@ -509,6 +508,7 @@ Namespace SunCalendar.Now
         Private Function ChangeDayOfWeek() As Integer
             Dim dayOfW As Integer
 
+            ChangeCurrentDate(DateFormatStyle.ShortDateString)
             ' The weekday count is anchored at 1376. It is the year offset plus the day of year,
             ' then one day per leap year from 1380 on. For 1380 with DayOfYear 1 it starts at 4 +
             ' 1 = 5. 1380 Mod 33 = 27 is not leap, so the result stays 5 (Wed).
@@ -872,13 +872,12 @@ Namespace SunCalendar.Now
             shd = ""
             result = ""
             If IsDate(date_Cal) Then
-                ' IsDate and DateDiff parse the input text with the current culture. Both parts of
-                ' 1/1/2000 are 1, so that literal reads the same whether the culture puts day or
-                ' month first.
-                i = DateDiff("d", "1/1/2000", date_Cal)
+                ' IsDate and DateDiff parse the input text with the current culture. The count
+                ' starts at 20 March 1952, day 0 (1331/01/01).
+                i = DateDiff("d", #3/20/1952#, date_Cal)
                 cycle = 4
                 ' This uses the same year, month and day split as DayAdder, starting from days
-                ' since 1/1/2000.
+                ' since 20 March 1952.
                 Do While i >= 365
                     i -= 365
                     cycle -= 1
@@ -955,11 +954,11 @@ Namespace SunCalendar.Now
         Private Function GetDateFromDiffDate(ByVal date_Cal As String) As String
             Dim timeDate As String = ""
             Dim timeDateDateTIme As Date
-            timeDateDateTIme = CDate("1/1/2000")
+            timeDateDateTIme = #3/20/1952#
             If IsValidDate(date_Cal) = True Then
                 Dim catDiffRet As Double
                 catDiffRet = CatchdayIntStarting(date_Cal)
-                ' Day number 0 (1331/01/01) gives 1/1/2000. The Date result is turned into a
+                ' Day number 0 (1331/01/01) gives 20 March 1952. The Date result is turned into a
                 ' String using the current culture.
                 timeDate = DateAdd(DateInterval.Day, catDiffRet, timeDateDateTIme)
             Else
@@ -1234,9 +1233,9 @@ Namespace SunCalendar.Now
             Dim sum As Double
             Dim Sum2 As Integer
             Dim d2 As Double
-            ' Only the year and month parts are kept. GetYearOfDate and GetMonthNumOfDate return
-            ' empty text for input that fails IsValidDate.
-            date_Cal = GetYearOfDate(date_Cal) & "/" & GetMonthNumOfDate(date_Cal) & ""
+            ' The day is replaced by 01. GetYearOfDate and GetMonthNumOfDate return empty text for
+            ' input that fails IsValidDate.
+            date_Cal = GetYearOfDate(date_Cal) & "/" & GetMonthNumOfDate(date_Cal) & "/01"
 
             If IsValidDate(date_Cal) Then
                 y = Mid(date_Cal, 1, 4)
@@ -1312,9 +1311,8 @@ Namespace SunCalendar.Now
             Dim cycle As Integer
             shm = ""
             shd = ""
-            ' Today is written with the fa culture's date format, then DateDiff parses it and
-            ' counts whole days from 1/1/2000.
-            i = DateDiff("d", "1/1/2000", DateTime.Now.ToString(Nothing, Current.persianCultureInfo.DateTimeFormat))
+            ' Whole days from 20 March 1952 to today: day 0 of the count is 1331/01/01.
+            i = DateDiff("d", #3/20/1952#, DateTime.Now)
             cycle = 4
             ' This uses the same year, month and day split as DayAdder.
             Do While (i >= 365)
@@ -1632,9 +1630,9 @@ Namespace SunCalendar.Now
                         Exit For
                     End If
                 Next
-                If yearOk And monthOk And dayOk Then
-                    ' The text parts are compared with numbers, so VB converts them to Double. A
-                    ' non-numeric part throws InvalidCastException instead of returning False.
+                ' The text parts are compared with numbers, so VB converts them to Double; a
+                ' non-numeric part gives False.
+                If yearOk And monthOk And dayOk AndAlso IsNumeric(yearChar) AndAlso IsNumeric(monthChar) AndAlso IsNumeric(dayChar) Then
                     If yearChar >= 1331 And monthChar >= 1 And monthChar <= 12 And dayChar >= 1 And dayChar <= 31 Then valid = True
                 Else
                     valid = False
