@@ -10,8 +10,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Apps.txt is resolved against the current working directory, and a missing file throws
         ' during load. Each line becomes one product entry.
-        Dim xx As String = FileIO.FileSystem.ReadAllText("Apps.txt")
-        Dim all() As String = xx.Split(vbCrLf)
+        Dim all() As String = FileIO.FileSystem.ReadAllText("Apps.txt").Split(vbCrLf)
         For i As Integer = 0 To all.Length - 1
             ' Trim strips any leftover CR or LF from each piece, and blank pieces are skipped.
             If all(i).Trim <> "" Then
@@ -35,9 +34,9 @@ Public Class Form1
         End
     End Sub
 
-    Private Sub TextBoxControl2_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTo.btn2Click
-        Dim OpenFile As New SaveFileDialog()
-        With OpenFile
+    Private Sub txtTo_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTo.btn2Click
+        Dim SaveFile As New SaveFileDialog()
+        With SaveFile
             .Filter = "MilaRia Backup File Format (*.bak)|*.bak"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 txtTo.Text = .FileName
@@ -45,7 +44,7 @@ Public Class Form1
         End With
     End Sub
 
-    Private Sub TextBoxControl1_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFrom.btn2Click
+    Private Sub txtFrom_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFrom.btn2Click
         Dim OpenFolder As New FolderBrowserDialog()
         With OpenFolder
             If txtFrom.Text.Trim <> "" Then
@@ -57,7 +56,7 @@ Public Class Form1
         End With
     End Sub
 
-    Private Sub CButton1_ClickButtonArea(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnBackUpLocal.ClickButtonArea
+    Private Sub btnBackUpLocal_ClickButtonArea(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnBackUpLocal.ClickButtonArea
         If txtFrom.Text.Trim IsNot String.Empty And txtTo.Text.Trim IsNot String.Empty Then ''The Backup From Folder Path and backup to file path
             ' Indexes 0, 1 and 2 stand for Basic, Pro and Ultimate, so the line order in Apps.txt
             ' must match. An index with no case, or -1, shows the no-product message.
@@ -149,7 +148,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub CButton1_ClickButtonArea_1(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CButton1.ClickButtonArea
+    Private Sub CButton1_ClickButtonArea(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CButton1.ClickButtonArea
         ' Restore needs both the product folder and the backup file before any search starts.
         If txtpPath.Text.Trim IsNot String.Empty And txtbPath.Text.Trim IsNot String.Empty Then ''The product folder path and the backup file path
             Select Case ComboBox1.SelectedIndex
@@ -258,9 +257,9 @@ Public Class Form1
         End With
     End Sub
 
-    Private Sub TextBoxControl1_btn2Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtbackTo.btn2Click
-        Dim OpenFile As New SaveFileDialog()
-        With OpenFile
+    Private Sub txtbackTo_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtbackTo.btn2Click
+        Dim SaveFile As New SaveFileDialog()
+        With SaveFile
             .Filter = "MilaRia Backup File Format (*.bak)|*.bak"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 txtbackTo.Text = .FileName
@@ -312,7 +311,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub TextBoxControl2_btn2Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxControl2.btn2Click
+    Private Sub TextBoxControl2_btn2Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxControl2.btn2Click
         Dim OpenFile As New OpenFileDialog()
         With OpenFile
             .Filter = "MilaRia Backup File Format (*.bak)|*.bak"
