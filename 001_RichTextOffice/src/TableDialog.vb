@@ -32,22 +32,22 @@ Friend Class TableDialog
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Build Table before closing, so the caller can read it after OK.
-        creTable()
+        CreateTable()
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
-    Private Sub creTable()
+    Private Sub CreateTable()
         Dim sb As New System.Text.StringBuilder
-        Dim VmWidth As Integer
+        Dim cellRight As Integer
         For i As Integer = 0 To Val((txtRows.Text)) - 1
             sb.Append("\trowd\trrh400")
             ' Reset for each table row so every row starts at the left edge.
-            VmWidth = 0
+            cellRight = 0
             For ii As Integer = 0 To ResultGrid.RowCount - 1
                 ' \cellx takes each cell's right edge, so widths accumulate. For example, widths 1
                 ' and 2 give \cellx1000 and \cellx3000.
-                VmWidth += ResultGrid.Item(1, ii).Value * 1000
-                sb.Append(String.Format("\cellx{0}", VmWidth))
+                cellRight += ResultGrid.Item(1, ii).Value * 1000
+                sb.Append(String.Format("\cellx{0}", cellRight))
             Next
             sb.Append("\intbl")
             For ii As Integer = 0 To ResultGrid.RowCount - 1
