@@ -84,48 +84,48 @@ Partial Public Class MonthViewCAL
     ''' </summary>
     Private _gregorianCulture As CultureInfo
     Private _localCulture As CultureInfo
-    Private _alternateCulture As CultureInfo
+    Private _jalaliCulture As CultureInfo
     Private _persianCalendar As PersianCalendar
-    Private _displayYear As Integer
-    Private _displayMonth As Integer
-    Private _hijriYear As Integer
-    Private _firstDayIndex As Integer
+    Private _monthStep As Integer
     Private _gregorianMonth As Integer
+    Private _hijriMonth As Integer
+    Private _jalaliMonth As Integer
+    Private _gregorianYear As Integer
     Private _monthShift As Integer
-    Private _columnCount As Integer
-    Private _headerColor As Color
+    Private _jalaliYear As Integer
+    Private _borderColor As Color
     ''' <summary>
     ''' The selected date is held in two fields of different types, a DateTime here and a String in
     ''' _selectedDate.
     ''' </summary>
-    Private _selectedDate2 As DateTime
+    Private _qDate As DateTime
     Private _titleMode As TitleMode
     Private _titleFont As Font
-    Private _dayFont As Font
-    Private _baseDayFont As Font
-    Private _eventFont As Font
+    Private _subtitleFont As Font
+    Private _daysFont As Font
+    Private _prevMonthDaysFont As Font
     Private _cornersSetting As GARTALIN.Windows.Forms.CornersProperty
-    Private _holidayFont As Font
-    Private _todayFont As Font
-    Private _selectedFont As Font
-    Private _todayColor As Color
-    Private _PrevMonthDaysColor As Color
-    Private _holidayColor As Color
-    Private _eventColor As Color
+    Private _nextMonthDaysFont As Font
+    Private _monthNameFont As Font
+    Private _optionButtonFont As Font
+    Private _thisMonthDayColor As Color
+    Private _lastMonthDayColor As Color
+    Private _nextMonthDaysColor As Color
+    Private _holidaysColor As Color
     Private _calendarStyle As CalendarStyle
     Private _showPrevMonth As Boolean
-    Private _showHijri As Boolean
+    Private _showNextMonth As Boolean
     Private _firstWeekDay As WeekDayGregorian
     Private _dayType As DayType
-    Private _weekendStart As WeekDayGregorian
-    Private _weekendEnd As WeekDayGregorian
+    Private _firstHoliday As WeekDayGregorian
+    Private _secondHoliday As WeekDayGregorian
     Private _conversionsVisible As Boolean
     Private _eventsVisible As Boolean
     Private _viewMode As ViewMode
     Private _hijriDayOffset As Integer
     Private _selectedDate As String
     Private _todayMark As TodaySign
-    Private _borderColor As Color
+    Private _todayBackColor As Color
     Private _daysBackColor As Color
     Private _daysTitleBackColor As Color
     Private _baseFont As Font
@@ -138,21 +138,20 @@ Partial Public Class MonthViewCAL
     Public Sub New()
         _gregorianCulture = New CultureInfo("en-US")
         _hijriCulture = New CultureInfo("ar-SA")
-        Shamsi_M_Culture = _hijriCulture
-        _alternateCulture = New CultureInfo("fa-IR")
+        _jalaliCulture = New CultureInfo("fa-IR")
         _persianCalendar = New PersianCalendar()
         InitializeComponent()
         _titleFont = Font
-        _dayFont = Font
-        _baseDayFont = Font
-        _eventFont = Font
-        _holidayFont = Font
-        _todayFont = Font
-        _selectedFont = Font
+        _subtitleFont = Font
+        _daysFont = Font
+        _prevMonthDaysFont = Font
+        _nextMonthDaysFont = Font
+        _monthNameFont = Font
+        _optionButtonFont = Font
         _baseFont = Font
         _firstWeekDay = WeekDayGregorian.Saturday
-        _weekendStart = WeekDayGregorian.Friday
-        _weekendEnd = WeekDayGregorian.None
+        _firstHoliday = WeekDayGregorian.Friday
+        _secondHoliday = WeekDayGregorian.None
         RenderWeekHeaders()
         UpdateTodayButton()
     End Sub
@@ -179,7 +178,6 @@ Partial Public Class MonthViewCAL
 
 #Region "Private Members"
 
-    Private Shamsi_M_Culture As CultureInfo
     Private TodayMonth As Integer
 
 #End Region
@@ -230,42 +228,42 @@ Partial Public Class MonthViewCAL
                btnDay39.Click, _
                btnDay40.Click, btnDay41.Click, btnDay42.Click
 
-        Dim db As Date
+        Dim dayDate As Date
         ' Tag is read late-bound from Object. Its format depends on the style: eight digits
         ' "yyyyMMdd" for Gregorian and Hijri, "y/m/d" for Persian.
-        Dim i As String = sender.Tag
+        Dim dayTag As String = sender.Tag
         ' This is stored before any parsing. If a parse below throws, _selectedDate keeps the new
         ' tag, but the display is not updated and ClickDay is not raised.
-        _selectedDate = i
+        _selectedDate = dayTag
 
         Select Case CalenderType
             Case CalendarStyle.Gregorian
                 ' ParseExact reads the digits with the calendar of the culture passed in, so the
                 ' culture decides which calendar the year is in.
-                db = Date.ParseExact(sender.Tag, "yyyyMMdd", _gregorianCulture)
+                dayDate = Date.ParseExact(sender.Tag, "yyyyMMdd", _gregorianCulture)
                 btnSelected.RightToLeft = System.Windows.Forms.RightToLeft.No
-                btnSelected.Text = "انتخاب شده: " & i
-                qDate = db
+                btnSelected.Text = "انتخاب شده: " & dayTag
+                qDate = dayDate
             Case CalendarStyle.Hijri
-                db = Date.ParseExact(sender.Tag, "yyyyMMdd", Shamsi_M_Culture)
-                db = db.AddDays(-1 * _hijriDayOffset)
+                dayDate = Date.ParseExact(sender.Tag, "yyyyMMdd", _hijriCulture)
+                dayDate = dayDate.AddDays(-1 * _hijriDayOffset)
                 btnSelected.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-                btnSelected.Text = "انتخاب شده: " & i
+                btnSelected.Text = "انتخاب شده: " & dayTag
             Case Else
 
                 ' Needs exactly three "/"-separated parts. Fewer throw IndexOutOfRangeException,
                 ' and non-numeric parts fail the implicit Integer conversion.
-                Dim d() As String = i.Split("/")
-                db = New Date(d(0), d(1), d(2))
+                Dim d() As String = dayTag.Split("/")
+                dayDate = New Date(d(0), d(1), d(2))
                 btnSelected.RightToLeft = System.Windows.Forms.RightToLeft.Yes
-                btnSelected.Text = "انتخاب شده: " & i
-                qDate = GARTALIN.Date.SunCalendar.SunCalendar.Shamsi2MiladiD(i)
+                btnSelected.Text = "انتخاب شده: " & dayTag
+                qDate = GARTALIN.Date.SunCalendar.SunCalendar.Shamsi2MiladiD(dayTag)
 
         End Select
 
         ' When today is picked, the selected button is hidden and its column is set to width 0, so
         ' the today button stands alone.
-        If i = DToday.Tag Then
+        If dayTag = DToday.Tag Then
             btnSelected.Visible = False
             tblConversions.ColumnStyles(0).Width = 0
         Else
@@ -274,7 +272,7 @@ Partial Public Class MonthViewCAL
         End If
         ' The display and stored date are updated before ClickDay is raised, so handlers already
         ' see the new selection. The sender passed on is the clicked day button.
-        ShowDate(db)
+        ShowDate(dayDate)
 
         RaiseEvent ClickDay(sender, e)
     End Sub
@@ -346,11 +344,11 @@ Partial Public Class MonthViewCAL
         MonthButton12.Tag = 12
 
         If CalenderType = CalendarStyle.Gregorian Then
-            btnT.Text = CStr(_gregorianMonth)
+            btnT.Text = CStr(_gregorianYear)
         ElseIf CalenderType = CalendarStyle.Hijri Then
             btnT.Text = CStr(TodayMonth)
         Else
-            btnT.Text = CStr(_columnCount)
+            btnT.Text = CStr(_jalaliYear)
         End If
 
         ' The year view's today button carries the same tag as DToday, so both resolve to the same
@@ -362,7 +360,7 @@ Partial Public Class MonthViewCAL
 
 #End Region
 
-    Private _hijriMonth As Integer
+    Private _hijriYear As Integer
 
     ''' <summary>
     ''' Each header click climbs one level: Year to Decade, Decade to Century. In Century mode the
@@ -436,14 +434,14 @@ Partial Public Class MonthViewCAL
             If CalenderType = CalendarStyle.Gregorian Then
                 ' In Year mode the header holds the year, and the cell's Tag holds the month
                 ' number set below.
-                _gregorianMonth = CInt(btnT.Text)
-                _displayMonth = CInt(e.Tag)
+                _gregorianYear = CInt(btnT.Text)
+                _gregorianMonth = CInt(e.Tag)
             ElseIf CalenderType = CalendarStyle.Hijri Then
-                _hijriMonth = CInt(btnT.Text)
-                _hijriYear = CInt(e.Tag)
+                _hijriYear = CInt(btnT.Text)
+                _hijriMonth = CInt(e.Tag)
             Else
-                _columnCount = CInt(btnT.Text)
-                _firstDayIndex = CInt(e.Tag)
+                _jalaliYear = CInt(btnT.Text)
+                _jalaliMonth = CInt(e.Tag)
             End If
             ShowMonth(CInt(btnT.Text), CInt(e.Tag))
         ElseIf _viewMode = ViewMode.Decade Then
@@ -531,9 +529,9 @@ Partial Public Class MonthViewCAL
 #End Region
 
     Private Sub ResetToMonthView(ByVal e As Object, ByVal am As System.EventArgs) Handles btnToday.Click
-        ' _displayYear is reset and the mode is set to Month before LoadCalendarFields runs, so
+        ' _monthStep is reset and the mode is set to Month before LoadCalendarFields runs, so
         ' the reload starts from these values.
-        _displayYear = 0
+        _monthStep = 0
         _viewMode = ViewMode.Month
         LoadCalendarFields()
         btnSelected.Visible = False
@@ -544,7 +542,7 @@ Partial Public Class MonthViewCAL
     End Sub
 
     Private Sub HandleDayClick(ByVal e As Object, ByVal am As System.EventArgs) Handles DToday.Click
-        _displayYear = 0
+        _monthStep = 0
         LoadCalendarFields()
         ' _selectedDate is stored before the handler runs, so the handler can already read the new
         ' value.
@@ -562,26 +560,26 @@ Partial Public Class MonthViewCAL
         ' The third argument to AddMonthsToYearMonth is the paging step, and this handler
         ' always sets it to 1. HandlePrevClick sets it to -1, so both handlers can share the
         ' same calls.
-        _displayYear = 1
-        Dim DSession() As String
-        Dim JSession() As String
-        Dim HSession() As String
+        _monthStep = 1
+        Dim gregorianParts() As String
+        Dim jalaliParts() As String
+        Dim hijriParts() As String
         Dim X As Integer
         If CalendarViewMode = ViewMode.Month Then
             If CalenderType = CalendarStyle.Gregorian Then
                 ' The result is split on "/" and its first two parts go to ShowMonth. The
                 ' returned string must contain at least one "/", or reading index 1 throws
                 ' IndexOutOfRangeException.
-                DSession = AddMonthsToYearMonth(_gregorianMonth, _displayMonth, _displayYear).Split("/")
-                ShowMonth(DSession(0), DSession(1))
+                gregorianParts = AddMonthsToYearMonth(_gregorianYear, _gregorianMonth, _monthStep).Split("/")
+                ShowMonth(gregorianParts(0), gregorianParts(1))
             ElseIf CalenderType = CalendarStyle.Hijri Then
-                HSession = AddMonthsToYearMonth(_hijriMonth, _hijriYear, _displayYear).Split("/")
-                ShowMonth(HSession(0), HSession(1))
+                hijriParts = AddMonthsToYearMonth(_hijriYear, _hijriMonth, _monthStep).Split("/")
+                ShowMonth(hijriParts(0), hijriParts(1))
             ElseIf CalenderType = CalendarStyle.Jalali Then
                 ' The Jalali branch passes its fields in the same argument order as the
                 ' Gregorian and Hijri branches.
-                JSession = AddMonthsToYearMonth(_columnCount, _firstDayIndex, _displayYear).Split("/")
-                ShowMonth(JSession(0), JSession(1))
+                jalaliParts = AddMonthsToYearMonth(_jalaliYear, _jalaliMonth, _monthStep).Split("/")
+                ShowMonth(jalaliParts(0), jalaliParts(1))
             End If
         ElseIf CalendarViewMode = ViewMode.Year Then
             ' This relies on late-bound String + Integer conversion: a title of "1400" becomes
@@ -635,21 +633,21 @@ Partial Public Class MonthViewCAL
 
     Private Sub HandlePrevClick(ByVal e As Object, ByVal c As System.EventArgs) Handles DPrevMonth.Click, DPrev.Click, GlassButton3.Click
         ' A step of -1 makes the shared AddMonthsToYearMonth calls move one month back.
-        _displayYear = -1
-        Dim DSession() As String
-        Dim JSession() As String
-        Dim HSession() As String
+        _monthStep = -1
+        Dim gregorianParts() As String
+        Dim jalaliParts() As String
+        Dim hijriParts() As String
         Dim x As Integer
         If CalendarViewMode = ViewMode.Month Then
             If CalenderType = CalendarStyle.Gregorian Then
-                DSession = AddMonthsToYearMonth(_gregorianMonth, _displayMonth, _displayYear).Split("/")
-                ShowMonth(DSession(0), DSession(1))
+                gregorianParts = AddMonthsToYearMonth(_gregorianYear, _gregorianMonth, _monthStep).Split("/")
+                ShowMonth(gregorianParts(0), gregorianParts(1))
             ElseIf CalenderType = CalendarStyle.Hijri Then
-                HSession = AddMonthsToYearMonth(_hijriMonth, _hijriYear, _displayYear).Split("/")
-                ShowMonth(HSession(0), HSession(1))
+                hijriParts = AddMonthsToYearMonth(_hijriYear, _hijriMonth, _monthStep).Split("/")
+                ShowMonth(hijriParts(0), hijriParts(1))
             ElseIf CalenderType = CalendarStyle.Jalali Then
-                JSession = AddMonthsToYearMonth(_columnCount, _firstDayIndex, _displayYear).Split("/")
-                ShowMonth(JSession(0), JSession(1))
+                jalaliParts = AddMonthsToYearMonth(_jalaliYear, _jalaliMonth, _monthStep).Split("/")
+                ShowMonth(jalaliParts(0), jalaliParts(1))
             End If
         ElseIf CalendarViewMode = ViewMode.Year Then
             ' Late-bound String - Integer conversion turns "1400" into 1399. A non-numeric
@@ -706,10 +704,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property CalendarBorderColor As Color
         Get
-            Return _headerColor
+            Return _borderColor
         End Get
         Set(ByVal value As Color)
-            _headerColor = value
+            _borderColor = value
         End Set
     End Property
 
@@ -718,10 +716,10 @@ Partial Public Class MonthViewCAL
     ''' </summary>
     Public Property qDate As Date
         Get
-            Return _selectedDate2
+            Return _qDate
         End Get
         Set(ByVal value As Date)
-            _selectedDate2 = value
+            _qDate = value
             Refresh()
         End Set
     End Property
@@ -757,10 +755,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property SubtitleFont As Font
         Get
-            Return _dayFont
+            Return _subtitleFont
         End Get
         Set(ByVal value As Font)
-            _dayFont = value
+            _subtitleFont = value
             ApplyFonts()
         End Set
     End Property
@@ -771,10 +769,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property DaysFont As Font
         Get
-            Return _baseDayFont
+            Return _daysFont
         End Get
         Set(ByVal value As Font)
-            _baseDayFont = value
+            _daysFont = value
             LoadCalendarFields()
         End Set
     End Property
@@ -782,10 +780,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property PrevMonthDaysFont As Font
         Get
-            Return _eventFont
+            Return _prevMonthDaysFont
         End Get
         Set(ByVal value As Font)
-            _eventFont = value
+            _prevMonthDaysFont = value
             LoadCalendarFields()
         End Set
     End Property
@@ -804,10 +802,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property NextMonthDaysFont As Font
         Get
-            Return _holidayFont
+            Return _nextMonthDaysFont
         End Get
         Set(ByVal value As Font)
-            _holidayFont = value
+            _nextMonthDaysFont = value
             LoadCalendarFields()
         End Set
     End Property
@@ -815,10 +813,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property MonthNameFont As Font
         Get
-            Return _todayFont
+            Return _monthNameFont
         End Get
         Set(ByVal value As Font)
-            _todayFont = value
+            _monthNameFont = value
             ApplyFonts()
         End Set
     End Property
@@ -826,10 +824,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property OptionButtonFont As Font
         Get
-            Return _selectedFont
+            Return _optionButtonFont
         End Get
         Set(ByVal value As Font)
-            _selectedFont = value
+            _optionButtonFont = value
             ApplyFonts()
         End Set
     End Property
@@ -837,10 +835,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property ThisMonthDayColor As Color
         Get
-            Return _todayColor
+            Return _thisMonthDayColor
         End Get
         Set(ByVal value As Color)
-            _todayColor = value
+            _thisMonthDayColor = value
             LoadCalendarFields()
         End Set
     End Property
@@ -848,10 +846,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property LastMonthDayColor As Color
         Get
-            Return _PrevMonthDaysColor
+            Return _lastMonthDayColor
         End Get
         Set(ByVal value As Color)
-            _PrevMonthDaysColor = value
+            _lastMonthDayColor = value
             LoadCalendarFields()
         End Set
     End Property
@@ -859,10 +857,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property NextMonthDaysColor As Color
         Get
-            Return _holidayColor
+            Return _nextMonthDaysColor
         End Get
         Set(ByVal value As Color)
-            _holidayColor = value
+            _nextMonthDaysColor = value
             LoadCalendarFields()
         End Set
     End Property
@@ -870,10 +868,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")> _
     Public Property HolidaysColor As Color
         Get
-            Return _eventColor
+            Return _holidaysColor
         End Get
         Set(ByVal value As Color)
-            _eventColor = value
+            _holidaysColor = value
             LoadCalendarFields()
         End Set
     End Property
@@ -908,10 +906,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Options")> _
     Public Property ShowNextMonth As Boolean
         Get
-            Return _showHijri
+            Return _showNextMonth
         End Get
         Set(ByVal value As Boolean)
-            _showHijri = value
+            _showNextMonth = value
             LoadCalendarFields()
         End Set
     End Property
@@ -954,10 +952,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Options")> _
     Public Property FirstHoliday As WeekDayGregorian
         Get
-            Return _weekendStart
+            Return _firstHoliday
         End Get
         Set(ByVal value As WeekDayGregorian)
-            _weekendStart = value
+            _firstHoliday = value
             LoadCalendarFields()
         End Set
     End Property
@@ -968,10 +966,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Options")> _
     Public Property SecondHoliday As WeekDayGregorian
         Get
-            Return _weekendEnd
+            Return _secondHoliday
         End Get
         Set(ByVal value As WeekDayGregorian)
-            _weekendEnd = value
+            _secondHoliday = value
             LoadCalendarFields()
         End Set
     End Property
@@ -1023,10 +1021,10 @@ Partial Public Class MonthViewCAL
             Return _hijriDayOffset
         End Get
         Set(ByVal value As Integer)
-            ' Resetting _displayYear to 0 comes before the reload, so the fields are rebuilt from
+            ' Resetting _monthStep to 0 comes before the reload, so the fields are rebuilt from
             ' the corrected today.
             _hijriDayOffset = value
-            _displayYear = 0
+            _monthStep = 0
             UpdateTodayButton()
             LoadCalendarFields()
             ' Hides any selection shown under the previous correction.
@@ -1059,11 +1057,10 @@ Partial Public Class MonthViewCAL
     <Category("Calendar Appearance")>
     Public Property TodayBackColor() As Color
         Get
-            Return _borderColor
+            Return _todayBackColor
         End Get
         Set(ByVal value As Color)
-            ' The value is kept in _borderColor.
-            _borderColor = value
+            _todayBackColor = value
             LoadCalendarFields()
         End Set
     End Property
@@ -1528,20 +1525,20 @@ Partial Public Class MonthViewCAL
 
             ' In a custom format "/" becomes the culture's date separator. The Mid offsets below
             ' assume a four-digit year and a one-character separator.
-            Dim shamsi As String = DateTime.Now.ToString("yyyy/MM/dd", _gregorianCulture)
+            Dim today As String = DateTime.Now.ToString("yyyy/MM/dd", _gregorianCulture)
 
             Dim gregorianCal As New Globalization.GregorianCalendar
 
             ' In yyyy/MM/dd, characters 1 to 4 are the year, 6 and 7 the month and 9 and 10 the
             ' day. These parts are read as a Gregorian date, so _gregorianCulture must format with
             ' a Gregorian calendar.
-            Dim currentDate As New DateTime(CInt(Mid(shamsi, 1, 4)), CInt(Mid(shamsi, 6, 2)), CInt(Mid(shamsi, 9, 2)), gregorianCal)
+            Dim currentDate As New DateTime(CInt(Mid(today, 1, 4)), CInt(Mid(today, 6, 2)), CInt(Mid(today, 9, 2)), gregorianCal)
 
             ' Builds the Persian date as zero-padded yyyy/MM/dd, the form the SunCalendar helpers
             ' take here.
-            Dim x As String = _persianCalendar.GetYear(currentDate) & "/" & Format(_persianCalendar.GetMonth(currentDate), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(currentDate), "00")
+            Dim jalali As String = _persianCalendar.GetYear(currentDate) & "/" & Format(_persianCalendar.GetMonth(currentDate), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(currentDate), "00")
 
-            Me.DToday.Text = SunCalendar.SunCalendar.ShamsiWeekDay(x) & " - " & SunCalendar.SunCalendar.ShamsiDay(x) & " - " & SunCalendar.SunCalendar.ShamsiMonthName(x) & " - " & SunCalendar.SunCalendar.ShamsiYear(x)
+            Me.DToday.Text = SunCalendar.SunCalendar.ShamsiWeekDay(jalali) & " - " & SunCalendar.SunCalendar.ShamsiDay(jalali) & " - " & SunCalendar.SunCalendar.ShamsiMonthName(jalali) & " - " & SunCalendar.SunCalendar.ShamsiYear(jalali)
             Me.DToday.Tag = _persianCalendar.GetYear(currentDate) & "/" & Format(_persianCalendar.GetMonth(currentDate), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(currentDate), "00")
 
         End If
@@ -1559,9 +1556,9 @@ Partial Public Class MonthViewCAL
 
         Dim nFirstDayInWeek As Integer = -1
 
-        Dim egm As GregorianMonth
-        Dim ehm As HijriMonth
-        Dim ejm As JalaliMonth
+        Dim gregorianName As GregorianMonth
+        Dim hijriName As HijriMonth
+        Dim jalaliName As JalaliMonth
 
         ' Clear all 42 day labels (six rows of seven) first, so days left over from the previously
         ' shown month never remain.
@@ -1570,21 +1567,21 @@ Partial Public Class MonthViewCAL
         Next
         If Me.CalenderType = CalendarStyle.Gregorian Then
             Dim m1 As Date = Date.ParseExact(pYear & "/" & Format(pMonth, "00") & "/01", "yyyy/MM/dd", _gregorianCulture)
-            Dim strMic As String = m1.ToString("ddd", _gregorianCulture.DateTimeFormat)
+            Dim firstDayName As String = m1.ToString("ddd", _gregorianCulture.DateTimeFormat)
 
-            nFirstDayInWeek = ParseNameToIndex(strMic)
+            nFirstDayInWeek = ParseNameToIndex(firstDayName)
 
             Dim nDaysInMonth As Integer = System.DateTime.DaysInMonth(m1.Year, m1.Month)
             RenderCalendarDays(nFirstDayInWeek, nDaysInMonth, m1.Year, m1.Month)
             ShowDate(Date.Now)
         ElseIf Me.CalenderType = CalendarStyle.Hijri Then
             Dim H As New HijriCalendar
-            Dim Tarikh As New Date(pYear, pMonth, 1, H)
+            Dim firstDay As New Date(pYear, pMonth, 1, H)
             ' The weekday is taken after stepping back _hijriDayOffset days, so that offset shifts
             ' where the grid starts.
-            Dim StrTarikh As String = Tarikh.AddDays(-1 * _hijriDayOffset).ToString("ddd")
+            Dim firstDayName As String = firstDay.AddDays(-1 * _hijriDayOffset).ToString("ddd")
 
-            nFirstDayInWeek = ParseNameToIndex(StrTarikh)
+            nFirstDayInWeek = ParseNameToIndex(firstDayName)
             Dim nDaysInMonth As Integer = _hijriCulture.Calendar.GetDaysInMonth(pYear, pMonth)
 
             RenderCalendarDays(nFirstDayInWeek, nDaysInMonth, pYear, pMonth)
@@ -1594,19 +1591,19 @@ Partial Public Class MonthViewCAL
             ' Building the Date with the Persian calendar converts Persian y/m/1 to a real
             ' instant, so its weekday name is correct.
             Dim m1 As New Date(pYear, pMonth, 1, Me._persianCalendar)
-            Dim m As String = m1.ToString("ddd", _alternateCulture.DateTimeFormat)
-            nFirstDayInWeek = ParseNameToIndex(m)
+            Dim firstDayName As String = m1.ToString("ddd", _jalaliCulture.DateTimeFormat)
+            nFirstDayInWeek = ParseNameToIndex(firstDayName)
             Dim nDaysInMonth As Integer = GARTALIN.[Date].SunCalendar.SunCalendar.DaysInMonth(pYear, pMonth)
             RenderCalendarDays(nFirstDayInWeek, nDaysInMonth, pYear, pMonth)
 
 
-            Dim dt1 As String = Date.Now.ToString("yyyy/MM/dd", _gregorianCulture)
-            Dim perCul As GregorianCalendar = New GregorianCalendar()
-            Dim m2 As New DateTime(CInt(Mid(dt1, 1, 4)), CInt(Mid(dt1, 6, 2)), CInt(Mid(dt1, 9, 2)), perCul)
+            Dim today As String = Date.Now.ToString("yyyy/MM/dd", _gregorianCulture)
+            Dim gregorianCal As GregorianCalendar = New GregorianCalendar()
+            Dim currentDate As New DateTime(CInt(Mid(today, 1, 4)), CInt(Mid(today, 6, 2)), CInt(Mid(today, 9, 2)), gregorianCal)
 
             ' ShowDate gets today's Persian year, month and day stored in the fields of an
             ' ordinary Date. For example, Persian 1403/05/10 arrives as a Date whose Year is 1403.
-            ShowDate(Date.ParseExact(Me._persianCalendar.GetYear(m2) & "/" & Format(Me._persianCalendar.GetMonth(m2), "00") & "/" & Format(Me._persianCalendar.GetDayOfMonth(m2), "00"), "yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture))
+            ShowDate(Date.ParseExact(Me._persianCalendar.GetYear(currentDate) & "/" & Format(Me._persianCalendar.GetMonth(currentDate), "00") & "/" & Format(Me._persianCalendar.GetDayOfMonth(currentDate), "00"), "yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture))
 
 
         End If
@@ -1616,17 +1613,17 @@ Partial Public Class MonthViewCAL
 
             ' The month number is cast straight to the enum; ToString gives the member name, or
             ' the bare number if none matches.
-            egm = CType(pMonth, GregorianMonth)
+            gregorianName = CType(pMonth, GregorianMonth)
         ElseIf Me.CalenderType = CalendarStyle.Hijri Then
-            ehm = CType(pMonth, HijriMonth)
+            hijriName = CType(pMonth, HijriMonth)
 
         Else
 
-            ejm = CType(pMonth, JalaliMonth)
+            jalaliName = CType(pMonth, JalaliMonth)
         End If
 
         If Me.CalenderType = CalendarStyle.Gregorian Then
-            Me.DMonth.Text = egm.ToString() & "  " & pYear & "/" & Format(pMonth, "00")
+            Me.DMonth.Text = gregorianName.ToString() & "  " & pYear & "/" & Format(pMonth, "00")
             ' Only the Gregorian view resets to left-to-right; Hijri and Persian titles are shown
             ' right-to-left.
             Me.DMonth.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -1634,11 +1631,11 @@ Partial Public Class MonthViewCAL
 
         ElseIf Me.CalenderType = CalendarStyle.Hijri Then
 
-            Me.DMonth.Text = ehm.ToString() & "  " & pYear & "/" & Format(pMonth, "00")
+            Me.DMonth.Text = hijriName.ToString() & "  " & pYear & "/" & Format(pMonth, "00")
             Me.DMonth.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Else
 
-            Me.DMonth.Text = ejm.ToString() & "  " & pYear & "/" & Format(pMonth, "00")
+            Me.DMonth.Text = jalaliName.ToString() & "  " & pYear & "/" & Format(pMonth, "00")
             Me.DMonth.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         End If
 
@@ -1652,9 +1649,9 @@ Partial Public Class MonthViewCAL
                             ByVal year As Integer, _
                           ByVal month_ As Integer)
         If NO_Abonnement Then Exit Sub
-        ' One bold font, built from the family and size of _baseDayFont, is shared by all seven
+        ' One bold font, built from the family and size of _daysFont, is shared by all seven
         ' weekday header buttons. A new Font is made on every render.
-        Dim f As Font = New Font(_baseDayFont.FontFamily, _baseDayFont.Size, FontStyle.Bold)
+        Dim f As Font = New Font(_daysFont.FontFamily, _daysFont.Size, FontStyle.Bold)
         Day1Button.Font = f
         Day2Button.Font = f
         Day3Button.Font = f
@@ -1726,7 +1723,7 @@ Partial Public Class MonthViewCAL
         btnToday.BorderColor = CalendarBorderColor
 
 
-        Dim flg As Boolean
+        Dim foundFilledBox As Boolean
 
         ' The grid is 42 cells, six rows of seven. Only fill and border are reset here, so the
         ' empty-text checks below rely on cells this call does not fill still being blank.
@@ -1747,112 +1744,112 @@ Partial Public Class MonthViewCAL
                         ' Tag holds the date as year/MM/dd with the year unpadded. Neighbour-month
                         ' cells below use the same layout, taking the year and month from
                         ' AddMonthsToYearMonth.
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 1)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 1)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 1)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 1)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 1)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 1)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 1)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 1)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 1)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 1)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 1)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 1)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 1)).ForeColor = _thisMonthDayColor
                     Next
                 End If
             Case WeekDayGregorian.Sunday
                 If (WeekStartDay > dayCode) Then
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 2)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 2)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 2)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 2)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 2)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 2)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 2)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 2)).ForeColor = _thisMonthDayColor
                     Next
                 End If
             Case WeekDayGregorian.Monday
                 If (WeekStartDay > dayCode) Then
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 3)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 3)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 3)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 3)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 3)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 3)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 3)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 3)).ForeColor = _thisMonthDayColor
                     Next
                 End If
             Case WeekDayGregorian.Tuesday
                 If (WeekStartDay > dayCode) Then
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 4)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 4)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 4)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 4)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 4)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 4)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 4)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 4)).ForeColor = _thisMonthDayColor
                     Next
                 End If
             Case WeekDayGregorian.Wednesday
                 If (WeekStartDay > dayCode) Then
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 5)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 5)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 5)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 5)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 5)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 5)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 5)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 5)).ForeColor = _thisMonthDayColor
                     Next
                 End If
             Case WeekDayGregorian.Thursday
                 If (WeekStartDay > dayCode) Then
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 6)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 6)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 6)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 6)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 6)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 6)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 6)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 6)).ForeColor = _thisMonthDayColor
                     Next
                 End If
             Case WeekDayGregorian.Friday
                 If (WeekStartDay > dayCode) Then
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + 7 + dayCode - 7)).ForeColor = _thisMonthDayColor
                     Next
                 Else
                     For k = 1 To intMonthDays
                         tblDays.Controls("btnDay" & (k + dayCode - 7)).Text = Format(k, "00")
-                        CType(tblDays.Controls("btnDay" & (k + dayCode - 7)), Control).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
-                        tblDays.Controls("btnDay" & (k + dayCode - 7)).Font = _baseDayFont
-                        tblDays.Controls("btnDay" & (k + dayCode - 7)).ForeColor = _todayColor
+                        tblDays.Controls("btnDay" & (k + dayCode - 7)).Tag = year & "/" & Format(month_, "00") & "/" & Format(k, "00")
+                        tblDays.Controls("btnDay" & (k + dayCode - 7)).Font = _daysFont
+                        tblDays.Controls("btnDay" & (k + dayCode - 7)).ForeColor = _thisMonthDayColor
                     Next
                 End If
         End Select
@@ -1861,15 +1858,15 @@ Partial Public Class MonthViewCAL
         ' A blank grid here means no branch above wrote any text, for instance when WeekStartDay
         ' matches none of the seven cases. The method then leaves without neighbour days, holiday
         ' colours or UpdateDayButtons.
-        flg = False
+        foundFilledBox = False
         For index As Integer = 1 To 42
             If tblDays.Controls("btnDay" & index).Text <> "" Then
-                flg = True
+                foundFilledBox = True
                 Exit For
             End If
         Next
 
-        If flg = False Then Exit Sub
+        If foundFilledBox = False Then Exit Sub
 
         If ShowPrevMonth Then
             Dim countFirstRow As Integer = 0
@@ -1902,9 +1899,9 @@ Partial Public Class MonthViewCAL
                 ' The previous month's last days are right-aligned up to D(countFirstRow). With 3
                 ' blanks and a 30-day month, D1..D3 show 28, 29, 30.
                 tblDays.Controls("btnDay" & index).Text = daymaxPrv - countFirstRow + index
-                CType(tblDays.Controls("btnDay" & index), Control).Tag = u(0) & "/" & Format(CInt(u(1)), "00") & "/" & Format(daymaxPrv - countFirstRow + index, "00")
-                tblDays.Controls("btnDay" & index).ForeColor = _PrevMonthDaysColor
-                tblDays.Controls("btnDay" & index).Font = _eventFont
+                tblDays.Controls("btnDay" & index).Tag = u(0) & "/" & Format(CInt(u(1)), "00") & "/" & Format(daymaxPrv - countFirstRow + index, "00")
+                tblDays.Controls("btnDay" & index).ForeColor = _lastMonthDayColor
+                tblDays.Controls("btnDay" & index).Font = _prevMonthDaysFont
             Next
         End If
 
@@ -1933,10 +1930,10 @@ Partial Public Class MonthViewCAL
             For index As Integer = 1 To countLastRows
                 ' Next-month days count up from 01 after the current month's last day. If that day
                 ' sits in D35, the 7 blanks D36..D42 get 01..07.
-                tblDays.Controls("btnDay" & (42 - countLastRows + index)).Text = Format(CInt(index), "00")
-                CType(tblDays.Controls("btnDay" & (42 - countLastRows + index)), Control).Tag = u(0) & "/" & Format(CInt(u(1)), "00") & "/" & Format(CInt(index), "00")
-                tblDays.Controls("btnDay" & (42 - countLastRows + index)).ForeColor = _holidayColor
-                tblDays.Controls("btnDay" & (42 - countLastRows + index)).Font = _holidayFont
+                tblDays.Controls("btnDay" & (42 - countLastRows + index)).Text = Format(index, "00")
+                tblDays.Controls("btnDay" & (42 - countLastRows + index)).Tag = u(0) & "/" & Format(CInt(u(1)), "00") & "/" & Format(index, "00")
+                tblDays.Controls("btnDay" & (42 - countLastRows + index)).ForeColor = _nextMonthDaysColor
+                tblDays.Controls("btnDay" & (42 - countLastRows + index)).Font = _nextMonthDaysFont
             Next
 
         End If
@@ -1952,12 +1949,12 @@ Partial Public Class MonthViewCAL
                 Dim Firstindex As Integer = FirstHoliday - WeekStartDay + 1
 
                 For j = 0 To 5
-                    tblDays.Controls("btnDay" & (Firstindex + j * 7)).ForeColor = _eventColor
+                    tblDays.Controls("btnDay" & (Firstindex + j * 7)).ForeColor = _holidaysColor
                 Next
             Else
                 Dim Firstindex As Integer = 7 - WeekStartDay + FirstHoliday + 1
                 For j = 0 To 5
-                    tblDays.Controls("btnDay" & (Firstindex + j * 7)).ForeColor = _eventColor
+                    tblDays.Controls("btnDay" & (Firstindex + j * 7)).ForeColor = _holidaysColor
                 Next
             End If
         End If
@@ -1967,12 +1964,12 @@ Partial Public Class MonthViewCAL
             If SecondHoliday >= WeekStartDay Then
                 Dim Secondindex As Integer = SecondHoliday - WeekStartDay + 1
                 For j = 0 To 5
-                    tblDays.Controls("btnDay" & (Secondindex + j * 7)).ForeColor = _eventColor
+                    tblDays.Controls("btnDay" & (Secondindex + j * 7)).ForeColor = _holidaysColor
                 Next
             Else
                 Dim Secondindex As Integer = 7 - WeekStartDay + SecondHoliday + 1
                 For j = 0 To 5
-                    tblDays.Controls("btnDay" & (Secondindex + j * 7)).ForeColor = _eventColor
+                    tblDays.Controls("btnDay" & (Secondindex + j * 7)).ForeColor = _holidaysColor
                 Next
             End If
         End If
@@ -1995,81 +1992,81 @@ Partial Public Class MonthViewCAL
             ' Day buttons are looked up by name, btnDay1 to btnDay42 (six rows of seven). The
             ' first missing name returns at once, so later buttons and the four header buttons
             ' below stay unstyled.
-            Dim btmp As CButton = DirectCast(tblDays.Controls("btnDay" & i), CButton)
-            If btmp Is Nothing Then
+            Dim dayButton As CButton = DirectCast(tblDays.Controls("btnDay" & i), CButton)
+            If dayButton Is Nothing Then
                 Return
             End If
             ' The image is inset 20 px in width and 6 px in height. For example, a 40x30 button
             ' gets a 20x24 image.
-            btmp.ImageSize = New Size(btmp.Width - 20, btmp.Height - 6)
+            dayButton.ImageSize = New Size(dayButton.Width - 20, dayButton.Height - 6)
             If TodayMark = TodaySign.Image Then
                 ' Tags are compared as Object with late binding. A day button counts as today when
                 ' its Tag equals DToday.Tag.
                 If tblDays.Controls("btnDay" & i).Tag = DToday.Tag Then
-                    btmp.Image = My.Resources.ImageResources.TodaySe
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = TodayBackColor
+                    dayButton.Image = My.Resources.ImageResources.TodaySe
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = TodayBackColor
                 Else
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = DaysBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = DaysBackColor
                 End If
 
             ElseIf TodayMark = TodaySign.Italic Then
                 If tblDays.Controls("btnDay" & i).Tag = DToday.Tag Then
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    ' Only today's button gets a new styled Font built from _baseDayFont's name
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    ' Only today's button gets a new styled Font built from _daysFont's name
                     ' and size. Other buttons keep their current font.
-                    btmp.Font = New System.Drawing.Font(_baseDayFont.Name, _baseDayFont.Size, FontStyle.Italic)
-                    btmp.ColorFillSolid = TodayBackColor
+                    dayButton.Font = New System.Drawing.Font(_daysFont.Name, _daysFont.Size, FontStyle.Italic)
+                    dayButton.ColorFillSolid = TodayBackColor
                 Else
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = DaysBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = DaysBackColor
                 End If
             ElseIf TodayMark = TodaySign.Bold Then
                 If tblDays.Controls("btnDay" & i).Tag = DToday.Tag Then
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.Font = New System.Drawing.Font(_baseDayFont.Name, _baseDayFont.Size, FontStyle.Bold)
-                    btmp.ColorFillSolid = TodayBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.Font = New System.Drawing.Font(_daysFont.Name, _daysFont.Size, FontStyle.Bold)
+                    dayButton.ColorFillSolid = TodayBackColor
                 Else
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = DaysBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = DaysBackColor
                 End If
             ElseIf TodayMark = TodaySign.Bold_Italic Then
                 If tblDays.Controls("btnDay" & i).Tag = DToday.Tag Then
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.Font = New System.Drawing.Font(_baseDayFont.Name, _baseDayFont.Size, FontStyle.Bold Or FontStyle.Italic)
-                    btmp.ColorFillSolid = TodayBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.Font = New System.Drawing.Font(_daysFont.Name, _daysFont.Size, FontStyle.Bold Or FontStyle.Italic)
+                    dayButton.ColorFillSolid = TodayBackColor
                 Else
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = DaysBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = DaysBackColor
                 End If
             ElseIf TodayMark = TodaySign.Underline Then
                 If tblDays.Controls("btnDay" & i).Tag = DToday.Tag Then
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.Font = New System.Drawing.Font(_baseDayFont.Name, _baseDayFont.Size, FontStyle.Underline)
-                    btmp.ColorFillSolid = TodayBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.Font = New System.Drawing.Font(_daysFont.Name, _daysFont.Size, FontStyle.Underline)
+                    dayButton.ColorFillSolid = TodayBackColor
                 Else
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = DaysBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = DaysBackColor
                 End If
             Else
                 If tblDays.Controls("btnDay" & i).Tag = DToday.Tag Then
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = TodayBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = TodayBackColor
                 Else
-                    btmp.Image = Nothing
-                    btmp.Corners = Corner
-                    btmp.ColorFillSolid = DaysBackColor
+                    dayButton.Image = Nothing
+                    dayButton.Corners = Corner
+                    dayButton.ColorFillSolid = DaysBackColor
                 End If
             End If
         Next
@@ -2084,31 +2081,28 @@ Partial Public Class MonthViewCAL
     End Sub
 
     Private Sub LoadCalendarFields()
-        _displayYear = 0
-        ' _displayMonth receives today's Gregorian month and _hijriYear the Hijri month; the paging
-        ' and title handlers read them as the months of _gregorianMonth and _hijriMonth.
-        _displayMonth = CInt(DateTime.Now.ToString("MM", _gregorianCulture.DateTimeFormat))
+        _monthStep = 0
+        _gregorianMonth = CInt(DateTime.Now.ToString("MM", _gregorianCulture.DateTimeFormat))
         ' Hijri values are taken after shifting today by _hijriDayOffset days. An offset of 1 on
         ' the last day of a Hijri month yields day 1 of the next month, so the month below can
         ' change too.
-        _hijriYear = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("MM", _hijriCulture.DateTimeFormat))
-        _firstDayIndex = _persianCalendar.GetMonth(DateTime.Now)
-        _gregorianMonth = CInt(DateTime.Now.ToString("yyyy", _gregorianCulture.DateTimeFormat))
-        _hijriMonth = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("yyyy", _hijriCulture.DateTimeFormat))
-        ' _firstDayIndex holds the Persian month and _columnCount the Persian year. ShowMonth gets
-        ' (year, month) in every style.
-        _columnCount = _persianCalendar.GetYear(DateTime.Now)
+        _hijriMonth = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("MM", _hijriCulture.DateTimeFormat))
+        _jalaliMonth = _persianCalendar.GetMonth(DateTime.Now)
+        _gregorianYear = CInt(DateTime.Now.ToString("yyyy", _gregorianCulture.DateTimeFormat))
+        _hijriYear = CInt(DateTime.Now.AddDays(_hijriDayOffset).ToString("yyyy", _hijriCulture.DateTimeFormat))
+        ' ShowMonth gets (year, month) in every style.
+        _jalaliYear = _persianCalendar.GetYear(DateTime.Now)
         If (CalenderType = CalendarStyle.Gregorian) Then
 
-            ShowMonth(_gregorianMonth, _displayMonth)
+            ShowMonth(_gregorianYear, _gregorianMonth)
 
         ElseIf (CalenderType = CalendarStyle.Hijri) Then
 
-            ShowMonth(_hijriMonth, _hijriYear)
+            ShowMonth(_hijriYear, _hijriMonth)
 
         ElseIf (CalenderType = CalendarStyle.Jalali) Then
 
-            ShowMonth(_columnCount, _firstDayIndex)
+            ShowMonth(_jalaliYear, _jalaliMonth)
 
         End If
 
@@ -2125,14 +2119,13 @@ Partial Public Class MonthViewCAL
             Me.tblConversions.ColumnStyles(1).Width = 0
             Me.tblConversions.ColumnStyles(2).Width = 50
             Me.tblConversions.ColumnStyles(3).Width = 50
-            Dim jalali As String = td.ToString("d", _gregorianCulture)
             ' Persian date string as year/MM/dd with zero-padded month and day. For example, month
             ' 7 and day 5 give .../07/05. The SunCalendar helpers parse this form.
-            Dim jalali2 As String = _persianCalendar.GetYear(td) & "/" & Format(_persianCalendar.GetMonth(td), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(td), "00")
+            Dim jalali As String = _persianCalendar.GetYear(td) & "/" & Format(_persianCalendar.GetMonth(td), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(td), "00")
 
             Me.btnGreg.Text = td.ToString("yyyy", _gregorianCulture.DateTimeFormat) & " (" & td.ToString("d", _gregorianCulture.DateTimeFormat) & ")"
             Me.HijriButton.Text = td.ToString("dd", _hijriCulture.DateTimeFormat) & td.AddDays(_hijriDayOffset).ToString("d", _hijriCulture.DateTimeFormat) & " (" & td.AddDays(_hijriDayOffset).ToString("d", _hijriCulture.DateTimeFormat) & ")"
-            Me.btnJalali.Text = SunCalendar.SunCalendar.ShamsiWeekDay(jalali2) & " " & SunCalendar.SunCalendar.ShamsiDay(jalali2) & " " & SunCalendar.SunCalendar.ShamsiMonthName(jalali2) & " " & SunCalendar.SunCalendar.ShamsiYear(jalali2) & " (" & jalali2 & ")"
+            Me.btnJalali.Text = SunCalendar.SunCalendar.ShamsiWeekDay(jalali) & " " & SunCalendar.SunCalendar.ShamsiDay(jalali) & " " & SunCalendar.SunCalendar.ShamsiMonthName(jalali) & " " & SunCalendar.SunCalendar.ShamsiYear(jalali) & " (" & jalali & ")"
 
         ElseIf (CalenderType = CalendarStyle.Hijri) Then
             Me.HijriButton.Visible = False
@@ -2141,11 +2134,11 @@ Partial Public Class MonthViewCAL
             Me.tblConversions.ColumnStyles(1).Width = 50
             Me.tblConversions.ColumnStyles(2).Width = 0
             Me.tblConversions.ColumnStyles(3).Width = 50
-            Dim jalali2 As String = _persianCalendar.GetYear(td) & "/" & Format(_persianCalendar.GetMonth(td), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(td), "00")
+            Dim jalali As String = _persianCalendar.GetYear(td) & "/" & Format(_persianCalendar.GetMonth(td), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(td), "00")
 
             Me.btnGreg.Text = td.ToString("yyyy", _gregorianCulture.DateTimeFormat) & " (" & td.ToString("d", _gregorianCulture.DateTimeFormat) & ")"
             Me.HijriButton.Text = td.ToString("yyyy", _hijriCulture.DateTimeFormat) & " (" & td.ToString("d", _hijriCulture.DateTimeFormat) & ")"
-            Me.btnJalali.Text = SunCalendar.SunCalendar.ShamsiWeekDay(jalali2) & " " & SunCalendar.SunCalendar.ShamsiDay(jalali2) & " " & SunCalendar.SunCalendar.ShamsiMonthName(jalali2) & " " & SunCalendar.SunCalendar.ShamsiYear(jalali2) & " (" & jalali2 & ")"
+            Me.btnJalali.Text = SunCalendar.SunCalendar.ShamsiWeekDay(jalali) & " " & SunCalendar.SunCalendar.ShamsiDay(jalali) & " " & SunCalendar.SunCalendar.ShamsiMonthName(jalali) & " " & SunCalendar.SunCalendar.ShamsiYear(jalali) & " (" & jalali & ")"
         Else
             Me.btnJalali.Visible = False
             Me.btnGreg.Visible = True
@@ -2157,16 +2150,13 @@ Partial Public Class MonthViewCAL
             ' In Jalali mode td is not a real date. Its Year, Month and Day are read as Persian
             ' parts and converted back to Gregorian, so callers must pass the Persian year, month
             ' and day in those fields.
-            Dim dates As String = td.Year & "/" & Format(td.Month, "00") & "/" & Format(td.Day, "00")
-            Dim cul As New GregorianCalendar
-
-            Dim dates2 As String = td.Year & "/" & Format(td.Month, "00") & "/" & Format(td.Day, "00")
+            Dim jalali As String = td.Year & "/" & Format(td.Month, "00") & "/" & Format(td.Day, "00")
 
 
             Dim en As Date
             ' CDate parses the converter's string with the current culture and throws
             ' InvalidCastException if it cannot. qDate ends up holding the Gregorian date, not td.
-            en = CDate(SunCalendar.SunCalendar.Shamsi2Miladi(dates2))
+            en = CDate(SunCalendar.SunCalendar.Shamsi2Miladi(jalali))
             Me.HijriButton.Text = en.ToString("dd", _hijriCulture.DateTimeFormat) & en.AddDays(_hijriDayOffset).ToString("d", _hijriCulture.DateTimeFormat) & " (" & en.AddDays(_hijriDayOffset).ToString("d", _hijriCulture.DateTimeFormat) & ")"
             Me.btnGreg.Text = en.ToString("yyyy", _gregorianCulture.DateTimeFormat) & " (" & en.ToString("d", _gregorianCulture.DateTimeFormat) & ")"
             qDate = en
@@ -2284,30 +2274,30 @@ Partial Public Class MonthViewCAL
     ''' </summary>
     Private Function AddMonthsToYearMonth _
     (ByRef Year As Integer, ByRef Month As Integer, ByVal Q As Integer) As String
-        Dim liA As Integer = 0
-        Dim [liB] As Integer = 0
+        Dim newMonth As Integer = 0
+        Dim newYear As Integer = 0
         If Q > 0 Then
             If Q + Month <= 12 Then
-                liA = Q + Month
-                [liB] = Year
+                newMonth = Q + Month
+                newYear = Year
             Else
-                ' Rem counts the months past December of Year. For example, Month 5 with Q 31
-                ' gives Rem 24.
-                Dim [Rem] As Integer = Q - (12 - Month)
-                [liB] = Year + 1
-                liA = [Rem] Mod 12
-                ' A Rem that is a multiple of 12 lands on December rather than month 0.
-                If liA = 0 Then liA = 12
-                ' This is floating division, so only a Rem above 12 adds extra years. Rem 24 has
-                ' Mod 0 and adds 24 \ 12 - 1 = 1, so May 2020 plus 31 months becomes December
-                ' 2022. Rem 12 stays at December of Year + 1.
-                If [Rem] / 12 > 1 Then
-                    If [Rem] Mod 12 = 0 Then
-                        Dim liC As Integer = [Rem] \ 12
-                        [liB] = [liB] + liC - 1
+                ' pastDecember counts the months past December of Year. For example, Month 5 with
+                ' Q 31 gives pastDecember 24.
+                Dim pastDecember As Integer = Q - (12 - Month)
+                newYear = Year + 1
+                newMonth = pastDecember Mod 12
+                ' A pastDecember that is a multiple of 12 lands on December rather than month 0.
+                If newMonth = 0 Then newMonth = 12
+                ' This is floating division, so only a pastDecember above 12 adds extra years.
+                ' pastDecember 24 has Mod 0 and adds 24 \ 12 - 1 = 1, so May 2020 plus 31 months
+                ' becomes December 2022. pastDecember 12 stays at December of Year + 1.
+                If pastDecember / 12 > 1 Then
+                    If pastDecember Mod 12 = 0 Then
+                        Dim extraYears As Integer = pastDecember \ 12
+                        newYear = newYear + extraYears - 1
                     Else
-                        Dim liC_ As Integer = [Rem] \ 12
-                        [liB] += liC_
+                        Dim extraYears As Integer = pastDecember \ 12
+                        newYear += extraYears
                     End If
                 End If
             End If
@@ -2315,29 +2305,29 @@ Partial Public Class MonthViewCAL
             ' A Q of 0 falls through to the last branch and leaves the pair unchanged when Month
             ' is 1 to 12.
             If Math.Abs(Q) = Month Then
-                liA = 12
-                [liB] = Year - 1
+                newMonth = 12
+                newYear = Year - 1
             ElseIf Math.Abs(Q) > Month Then
                 Dim t1 As Integer = (Month + Q)
-                [liB] = Year - 1
+                newYear = Year - 1
                 ' VB Mod keeps the sign of the dividend, so t1 = -1 gives 11 and t1 = -12 gives
                 ' 12. For example, March with Q -4 gives t1 = -1, which is November of Year - 1.
-                liA = 12 + t1 Mod 12
+                newMonth = 12 + t1 Mod 12
                 If Math.Abs(t1 / 12) >= 1 Then
                     ' Integer division truncates toward zero, so t1 = -13 gives -1. March with Q
                     ' -16 therefore ends in November of Year - 2.
-                    Dim liD As Integer = (t1 \ 12)
-                    [liB] += liD
+                    Dim extraYears As Integer = (t1 \ 12)
+                    newYear += extraYears
                 Else
                 End If
             Else
-                liA = (Month + Q)
-                [liB] = Year
+                newMonth = (Month + Q)
+                newYear = Year
             End If
         End If
-        Year = [liB]
-        Month = liA
-        Return Year & ResourceLookup.StringTable.GetString(438) & liA
+        Year = newYear
+        Month = newMonth
+        Return Year & ResourceLookup.StringTable.GetString(438) & newMonth
     End Function
     ''' <summary>
     ''' Returns the year/month text without changing its arguments. Only a Month + Q below 1 is
@@ -2372,9 +2362,8 @@ Partial Public Class MonthViewCAL
     Private Function BindCaptionToControl(ByVal dtm As Date, ByVal CalendarStyle As CalendarStyle)
         Dim greg As String
         Dim shamsi As String
-        Dim hijri As String
-        Dim sienmi As Date
-        Dim sienmi_ As GregorianCalendar
+        Dim jalali As String
+        Dim gregorianDate As Date
         ' Any CalendarStyle other than Gregorian or Hijri, including an undefined integer, takes
         ' the Jalali layout.
         If CalendarStyle = MonthViewCAL.CalendarStyle.Gregorian Then
@@ -2387,7 +2376,7 @@ Partial Public Class MonthViewCAL
             tblConversions.ColumnStyles(2).Width = 50
             tblConversions.ColumnStyles(3).Width = 50
             greg = dtm.ToString(ResourceLookup.StringTable.GetString(0), _gregorianCulture)
-            hijri = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
+            jalali = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444)) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetDayOfMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444))
             btnGreg.Text = dtm.ToString(ResourceLookup.StringTable.GetString(15002), _gregorianCulture.DateTimeFormat) & _
@@ -2399,7 +2388,7 @@ Partial Public Class MonthViewCAL
             tblConversions.ColumnStyles(1).Width = 50
             tblConversions.ColumnStyles(2).Width = 0
             tblConversions.ColumnStyles(3).Width = 50
-            hijri = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
+            jalali = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444)) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetDayOfMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444))
             btnGreg.Text = dtm.ToString(ResourceLookup.StringTable.GetString(15002), _gregorianCulture.DateTimeFormat) & _
@@ -2413,12 +2402,11 @@ Partial Public Class MonthViewCAL
             tblConversions.ColumnStyles(1).Width = 50
             tblConversions.ColumnStyles(2).Width = 50
             tblConversions.ColumnStyles(3).Width = 0
-            Dim hijri_ As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
+            Dim dateText As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
                 ResourceLookup.StringTable.GetString(438) & Format(dtm.Day, ResourceLookup.StringTable.GetString(444))
-            sienmi_ = New GregorianCalendar
-            Dim Sienmi___ As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
+            Dim jalaliDate As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
                 ResourceLookup.StringTable.GetString(438) & Format(dtm.Day, ResourceLookup.StringTable.GetString(444))
-            sienmi = SunCalendar.SunCalendar.Shamsi2Miladi(Sienmi___)
+            gregorianDate = SunCalendar.SunCalendar.Shamsi2Miladi(jalaliDate)
             shamsi = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
                ResourceLookup.StringTable.GetString(444)) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetDayOfMonth(dtm), _
                ResourceLookup.StringTable.GetString(444))
@@ -2437,7 +2425,7 @@ Partial Public Class MonthViewCAL
     ''' the text still alters the layout.
     ''' </summary>
     Private Function FormatDateForStyle(ByVal dtm As Date, ByVal CalendarStyle As CalendarStyle)
-        Dim hijri As String
+        Dim jalali As String
         If CalendarStyle = MonthViewCAL.CalendarStyle.Gregorian Then
             btnGreg.Visible = False
             HijriButton.Visible = True
@@ -2445,8 +2433,8 @@ Partial Public Class MonthViewCAL
             tblConversions.ColumnStyles(1).Width = 0
             tblConversions.ColumnStyles(2).Width = 50
             tblConversions.ColumnStyles(3).Width = 50
-            Dim hijri_ As String = dtm.ToString(ResourceLookup.StringTable.GetString(0), _gregorianCulture)
-            hijri = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
+            Dim dateText As String = dtm.ToString(ResourceLookup.StringTable.GetString(0), _gregorianCulture)
+            jalali = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444)) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetDayOfMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444))
             Return dtm.ToString(ResourceLookup.StringTable.GetString(0), _gregorianCulture.DateTimeFormat)
@@ -2468,16 +2456,15 @@ Partial Public Class MonthViewCAL
             tblConversions.ColumnStyles(1).Width = 50
             tblConversions.ColumnStyles(2).Width = 50
             tblConversions.ColumnStyles(3).Width = 0
-            Dim hijri_ As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
+            Dim dateText As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
                 ResourceLookup.StringTable.GetString(438) & Format(dtm.Day, ResourceLookup.StringTable.GetString(444))
-            Dim greg__ As New GregorianCalendar
-            Dim Greg___ As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
+            Dim jalaliDate As String = dtm.Year & ResourceLookup.StringTable.GetString(438) & Format(dtm.Month, ResourceLookup.StringTable.GetString(444)) & _
                 ResourceLookup.StringTable.GetString(438) & Format(dtm.Day, ResourceLookup.StringTable.GetString(444))
-            Dim sienmi As Date = SunCalendar.SunCalendar.Shamsi2Miladi(Greg___)
-            Dim shamsi__ As String = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
+            Dim gregorianDate As Date = SunCalendar.SunCalendar.Shamsi2Miladi(jalaliDate)
+            Dim shamsi As String = _persianCalendar.GetYear(dtm) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444)) & ResourceLookup.StringTable.GetString(438) & Format(_persianCalendar.GetDayOfMonth(dtm), _
                 ResourceLookup.StringTable.GetString(444))
-            Return shamsi__
+            Return shamsi
         End If
     End Function
 #End Region
