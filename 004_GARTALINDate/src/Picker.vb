@@ -19,7 +19,7 @@ Partial Public Class Picker
     ''' Culture fields are Nothing until assigned, so formatting must not run before they are
     ''' set.
     ''' </summary>
-    Dim _displayCulture As CultureInfo
+    Dim _gregorianCulture As CultureInfo
 
     Dim _hijriCulture As CultureInfo
 
@@ -32,7 +32,7 @@ Partial Public Class Picker
     ''' Integer fields start at zero until assigned. Zero is not a valid month or year, so these
     ''' must be set before any calendar conversion uses them.
     ''' </summary>
-    Dim _monthIndex As Integer
+    Dim _monthStep As Integer
 
     Dim _gregorianMonth As Integer
 
@@ -61,37 +61,37 @@ Partial Public Class Picker
     Private _titleFont As System.Drawing.Font
 
     ''' <summary>قلم</summary>
-    Private _dayFont As System.Drawing.Font
+    Private _subtitleFont As System.Drawing.Font
 
     ''' <summary>قلم</summary>
-    Private _weekDayFont As System.Drawing.Font
+    Private _daysFont As System.Drawing.Font
 
     ''' <summary>قلم</summary>
-    Private _headerFont As System.Drawing.Font
+    Private _prevMonthDaysFont As System.Drawing.Font
 
     ''' <summary>قلم</summary>
-    Private _todayFont As System.Drawing.Font
+    Private _nextMonthDaysFont As System.Drawing.Font
 
     ''' <summary>قلم</summary>
-    Private _selectedFont As System.Drawing.Font
+    Private _monthNameFont As System.Drawing.Font
 
     ''' <summary>قلم</summary>
-    Private _holidayFont As System.Drawing.Font
+    Private _optionButtonFont As System.Drawing.Font
 
-    Private _titleColor As System.Drawing.Color
+    Private _thisMonthDayColor As System.Drawing.Color
 
-    Private _dayColor As System.Drawing.Color
+    Private _lastMonthDayColor As System.Drawing.Color
 
-    Private _todayColor As System.Drawing.Color
+    Private _nextMonthDaysColor As System.Drawing.Color
 
     Private _holidayColor As System.Drawing.Color
 
     ''' <summary>نوع تقویم</summary>
     Private _calendarStyle As CalendarStyle
 
-    Private _showToday As Boolean
+    Private _showPrevMonth As Boolean
 
-    Private _showHolidays As Boolean
+    Private _showNextMonth As Boolean
 
     ''' <summary>نخستین روز هفته</summary>
     Private _firstWeekDay As WeekDayGregorian
@@ -103,9 +103,9 @@ Partial Public Class Picker
     ''' Uses the same WeekDayGregorian type as _firstWeekDay, so all week boundaries are
     ''' expressed in Gregorian weekday terms whatever calendar is shown.
     ''' </summary>
-    Private _startWeekDay As WeekDayGregorian
+    Private _firstHoliday As WeekDayGregorian
 
-    Private _endWeekDay As WeekDayGregorian
+    Private _secondHoliday As WeekDayGregorian
 
     ''' <summary>نما</summary>
     Private _viewMode As ViewMode
@@ -113,12 +113,12 @@ Partial Public Class Picker
     ''' <summary>
     ''' Integer offset that starts at zero, meaning no shift until it is set.
     ''' </summary>
-    Private _dayOffset As Integer
+    Private _hijriDayOffset As Integer
 
     ''' <summary>
     ''' Nothing until assigned. Any formatting call that reads it needs a value first.
     ''' </summary>
-    Private _dateFormat As String
+    Private _selectedDate As String
 
     ''' <summary>کلیک دکمه</summary>
     Public Event DayClick As DayClickEventHandler
@@ -132,21 +132,21 @@ Partial Public Class Picker
     ''' CalenderType is set.
     ''' </summary>
     Public Sub New()
-        _displayCulture = New CultureInfo("en-US")
+        _gregorianCulture = New CultureInfo("en-US")
         _hijriCulture = New CultureInfo("ar-SA")
         _jalaliCulture = New CultureInfo("fa-IR")
         _persianCalendar = New PersianCalendar()
         InitializeComponent()
         _titleFont = Font
-        _dayFont = Font
-        _weekDayFont = Font
-        _headerFont = Font
-        _todayFont = Font
-        _selectedFont = Font
-        _holidayFont = Font
+        _subtitleFont = Font
+        _daysFont = Font
+        _prevMonthDaysFont = Font
+        _nextMonthDaysFont = Font
+        _monthNameFont = Font
+        _optionButtonFont = Font
         _firstWeekDay = WeekDayGregorian.Saturday
-        _startWeekDay = WeekDayGregorian.Friday
-        _endWeekDay = WeekDayGregorian.None
+        _firstHoliday = WeekDayGregorian.Friday
+        _secondHoliday = WeekDayGregorian.None
         UpdateWeekHeader()
         UpdateTodayButton()
     End Sub
@@ -333,27 +333,26 @@ Partial Public Class Picker
 
 #Region " Days press event "
     Private Sub ApplySelectedDate(ByVal sender As System.Object, ByVal es As System.EventArgs) Handles lnkDay1.Click, lnkDay2.Click, lnkDay3.Click, lnkDay4.Click, lnkDay5.Click, lnkDay6.Click, lnkDay7.Click, lnkDay8.Click, lnkDay9.Click, lnkDay10.Click, lnkDay11.Click, lnkDay12.Click, lnkDay13.Click, lnkDay14.Click, lnkDay15.Click, lnkDay16.Click, lnkDay17.Click, lnkDay18.Click, lnkDay19.Click, lnkDay20.Click, lnkDay21.Click, lnkDay22.Click, lnkDay23.Click, lnkDay24.Click, lnkDay25.Click, lnkDay26.Click, lnkDay27.Click, lnkDay28.Click, lnkDay29.Click, lnkDay30.Click, lnkDay31.Click, lnkDay32.Click, lnkDay33.Click, lnkDay34.Click, lnkDay35.Click, lnkDay36.Click, lnkDay37.Click, lnkDay38.Click, lnkDay39.Click, lnkDay40.Click, lnkDay41.Click, lnkDay42.Click
-        Dim buttonText As String = sender.Tag
-        ' This keeps the raw tag text of the clicked day, not a format pattern.
-        _dateFormat = buttonText
+        Dim dayTag As String = sender.Tag
+        _selectedDate = dayTag
         If CalenderType = CalendarStyle.Gregorian Then
             ' ParseExact reads the tag in the calendar of the given culture. The same digits
             ' therefore produce a different DateTime per culture, and the result is always
             ' stored as a Gregorian DateTime.
-            _gregorianDate = System.DateTime.ParseExact(sender.Tag, "yyyy/MM/dd", _displayCulture)
+            _gregorianDate = System.DateTime.ParseExact(sender.Tag, "yyyy/MM/dd", _gregorianCulture)
         ElseIf CalenderType = CalendarStyle.Hijri Then
             _hijriCulture = New System.Globalization.CultureInfo("ar-sa")
             ' The tag holds Hijri digits, and the "ar-sa" culture turns them into a Gregorian
             ' DateTime.
             _gregorianDate = System.DateTime.ParseExact(sender.Tag, "yyyy/MM/dd", _hijriCulture)
-            ' The result is shifted back by _dayOffset days. For example, an offset of 2 turns
-            ' 2024/03/12 into 2024/03/10, and an offset of 0 leaves it unchanged.
-            _gregorianDate = _gregorianDate.AddDays(-1 * _dayOffset)
+            ' The result is shifted back by _hijriDayOffset days. For example, an offset of 2
+            ' turns 2024/03/12 into 2024/03/10, and an offset of 0 leaves it unchanged.
+            _gregorianDate = _gregorianDate.AddDays(-1 * _hijriDayOffset)
         Else
             Dim pDate As String()
-            Dim sntDate = SunCalendar.SunCalendar.Shamsi2Miladi(buttonText)
+            Dim sntDate = SunCalendar.SunCalendar.Shamsi2Miladi(dayTag)
             pDate = sntDate.Split("/"c)
-            _gregorianDate = SunCalendar.SunCalendar.Shamsi2MiladiD(buttonText)
+            _gregorianDate = SunCalendar.SunCalendar.Shamsi2MiladiD(dayTag)
         End If
 
         RaiseEvent DayClick(sender, es)
@@ -367,9 +366,7 @@ Partial Public Class Picker
     End Sub
 
     Private Sub SetGregorianDate(ByVal GD As System.DateTime)
-        Dim lnReal As System.Globalization.GregorianCalendar
-        Dim shml As String
-        Dim gerg As String
+        Dim jalali As String
 
         If CalenderType = CalendarStyle.Gregorian Then
             _gregorianDate = GD
@@ -378,15 +375,9 @@ Partial Public Class Picker
         Else
             ' GD is written as zero-padded "yyyy/MM/dd". For example, 5 March 2024 becomes
             ' "2024/03/05".
-            shml = GD.Year.ToString & "/" & Format(GD.Month, "00") & "/" & Format(GD.Day, "00")
-            lnReal = New System.Globalization.GregorianCalendar
-            gerg = GD.Year.ToString & "/" & Format(GD.Month, "00") & "/" & Format(GD.Day, "00")
-            Dim sntCalc As String
-            Dim Mil As DateTime
-            sntCalc = SunCalendar.SunCalendar.Shamsi2Miladi(gerg)
+            jalali = GD.Year.ToString & "/" & Format(GD.Month, "00") & "/" & Format(GD.Day, "00")
             ' CDate parses the converted text with the current culture's date rules.
-            Mil = CDate(sntCalc)
-            _gregorianDate = Mil
+            _gregorianDate = CDate(SunCalendar.SunCalendar.Shamsi2Miladi(jalali))
         End If
     End Sub
 
@@ -663,9 +654,9 @@ Partial Public Class Picker
     End Sub
 
     Private Sub ResetToMonthView(ByVal sender As Object, ByVal e As EventArgs) Handles btnToday.Click
-        ' Goes straight back to month view from any zoom level, with _monthIndex cleared before
+        ' Goes straight back to month view from any zoom level, with _monthStep cleared before
         ' today's page is rebuilt.
-        _monthIndex = 0
+        _monthStep = 0
         _viewMode = ViewMode.Month
         InitializeToday()
         tblViewer.ColumnStyles(1).Width = 100
@@ -673,11 +664,11 @@ Partial Public Class Picker
     End Sub
 
     Private Sub OnDayClick(ByVal sender As Object, ByVal e As EventArgs) Handles DToday.Click
-        _monthIndex = 0
+        _monthStep = 0
         InitializeToday()
         ' The today button's Tag holds today's date. It is stored before DayClick is raised so
         ' handlers already see it.
-        _dateFormat = CStr(sender.Tag)
+        _selectedDate = CStr(sender.Tag)
         RaiseEvent DayClick(sender, e)
     End Sub
 
@@ -995,14 +986,14 @@ Partial Public Class Picker
     Private Function LS(ByVal key As [Enum]) As String
         If TypeOf key Is LNG.Text Then
             Select Case DirectCast(key, LNG.Text)
-                Case LNG.Text.DateFormat : Return _displayCulture.DateTimeFormat.LongDatePattern
+                Case LNG.Text.DateFormat : Return _gregorianCulture.DateTimeFormat.LongDatePattern
                 Case LNG.Text.WeekDayFormat : Return "ddd"
                 Case Else : Return ""
             End Select
         End If
 
         Dim day As Integer = Convert.ToInt32(key)
-        Dim culture As CultureInfo = _displayCulture
+        Dim culture As CultureInfo = _gregorianCulture
         Dim enumName As String = CType(day, WeekDayGregorian).ToString()
         If TypeOf key Is LNG.WeekDayHijri Then
             culture = _hijriCulture
@@ -1027,33 +1018,33 @@ Partial Public Class Picker
 
         If CalenderType = CalendarStyle.Gregorian Then
 
-            DToday.Text = DateTime.Now.ToString(LS(LNG.DateFormat), _displayCulture)
+            DToday.Text = DateTime.Now.ToString(LS(LNG.DateFormat), _gregorianCulture)
             ' Tag always carries the date as yyyy/MM/dd in the active calendar, while Text
             ' carries the display form.
-            DToday.Tag = DateTime.Now.ToString("yyyy/MM/dd", _displayCulture)
+            DToday.Tag = DateTime.Now.ToString("yyyy/MM/dd", _gregorianCulture)
 
         ElseIf CalenderType = CalendarStyle.Hijri Then
 
-            ' Both the Hijri text and the tag are shifted by _dayOffset days.
-            DToday.Text = Hijri.Dates.HDateNowLong(_dayOffset)
-            DToday.Tag = Hijri.Dates.HDateNow(_dayOffset)
+            ' Both the Hijri text and the tag are shifted by _hijriDayOffset days.
+            DToday.Text = Hijri.Dates.HDateNowLong(_hijriDayOffset)
+            DToday.Tag = Hijri.Dates.HDateNow(_hijriDayOffset)
 
         Else
 
-            Dim xx As String = Date.Now.ToString("yyyy/MM/dd", _displayCulture)
+            Dim today As String = Date.Now.ToString("yyyy/MM/dd", _gregorianCulture)
 
-            Dim newCult1 As New System.Globalization.GregorianCalendar
+            Dim gregorianCal As New System.Globalization.GregorianCalendar
             ' Mid reads the year at positions 1-4, the month at 6-7 and the day at 9-10, so
             ' the formatted text must have a four-digit year and one-character separators.
-            Dim khDate1 As New Date(CInt(Mid(xx, 1, 4)), CInt(Mid(xx, 6, 2)), CInt(Mid(xx, 9, 2)), newCult1)
+            Dim currentDate As New Date(CInt(Mid(today, 1, 4)), CInt(Mid(today, 6, 2)), CInt(Mid(today, 9, 2)), gregorianCal)
 
             ' Month and day are zero-padded, so month 3 becomes "03" and the text keeps the
             ' yyyy/MM/dd shape used by the SunCalendar helpers.
-            Dim strEng1 As String = CStr(_persianCalendar.GetYear(khDate1)) & "/" & Format(_persianCalendar.GetMonth(khDate1), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(khDate1), "00")
+            Dim jalali As String = CStr(_persianCalendar.GetYear(currentDate)) & "/" & Format(_persianCalendar.GetMonth(currentDate), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(currentDate), "00")
 
-            DToday.Text = SunCalendar.SunCalendar.ShamsiWeekDay(strEng1) & " " & SunCalendar.SunCalendar.ShamsiDay(strEng1) & " " & SunCalendar.SunCalendar.ShamsiMonthName(strEng1) & " " & SunCalendar.SunCalendar.ShamsiYear(strEng1)
+            DToday.Text = SunCalendar.SunCalendar.ShamsiWeekDay(jalali) & " " & SunCalendar.SunCalendar.ShamsiDay(jalali) & " " & SunCalendar.SunCalendar.ShamsiMonthName(jalali) & " " & SunCalendar.SunCalendar.ShamsiYear(jalali)
 
-            DToday.Tag = CStr(_persianCalendar.GetYear(khDate1)) & "/" & Format(_persianCalendar.GetMonth(khDate1), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(khDate1), "00")
+            DToday.Tag = CStr(_persianCalendar.GetYear(currentDate)) & "/" & Format(_persianCalendar.GetMonth(currentDate), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(currentDate), "00")
 
         End If
 
@@ -1066,11 +1057,11 @@ Partial Public Class Picker
     ''' <param name="Month1">month to fill the days</param>
     Private Sub PaintMonthDays(ByVal Year1 As Integer, ByVal Month1 As Integer)
 
-        Dim intStartEQU As Integer = -1 '-1
+        Dim firstDay As Integer = -1 '-1
 
-        Dim GligorianX As GregorianMonth
-        Dim HijriX As HijriMonth
-        Dim JalaliX As JalaliMonth
+        Dim gregorianName As GregorianMonth
+        Dim hijriName As HijriMonth
+        Dim jalaliName As JalaliMonth
 
         ' Clears all 42 cells (6 rows x 7 columns) so a shorter month leaves no numbers from
         ' the previous one. Cells are found by the names lnkDay1 to lnkDay42, which must exist in
@@ -1087,58 +1078,49 @@ Partial Public Class Picker
         If CalenderType = CalendarStyle.Gregorian Then
 
             ' A Month1 outside 1..12 makes ParseExact throw a FormatException.
-            Dim dtDateM As DateTime = DateTime.ParseExact(Year1 & "/" & Format(Month1, "00") & "/01", "yyyy/MM/dd", _displayCulture)
+            Dim dtDateM As DateTime = DateTime.ParseExact(Year1 & "/" & Format(Month1, "00") & "/01", "yyyy/MM/dd", _gregorianCulture)
             ' The first day is formatted with the WeekDayFormat pattern and its name is parsed
             ' back into a column index, so that pattern must yield names ParseWeekdayName
             ' recognizes.
-            Dim CStartDayStr_M As String = dtDateM.ToString(LS(LNG.WeekDayFormat), _displayCulture.DateTimeFormat)
+            Dim firstDayName As String = dtDateM.ToString(LS(LNG.WeekDayFormat), _gregorianCulture.DateTimeFormat)
 
-            intStartEQU = ParseWeekdayName(CStartDayStr_M)
+            firstDay = ParseWeekdayName(firstDayName)
 
             Dim MDaysNumber As Integer = DateTime.DaysInMonth(dtDateM.Year, dtDateM.Month)
 
-            FillDayCells(intStartEQU, MDaysNumber, dtDateM.Year, dtDateM.Month)
+            FillDayCells(firstDay, MDaysNumber, dtDateM.Year, dtDateM.Month)
 
         ElseIf CalenderType = CalendarStyle.Hijri Then
 
             Dim hc As System.Globalization.Calendar = _hijriCulture.Calendar
             Dim HDate As New Date(Year1, Month1, 1, hc)
 
-            ' The weekday is read from the first day shifted back by _dayOffset, the same
+            ' The weekday is read from the first day shifted back by _hijriDayOffset, the same
             ' offset the Hijri today button uses, so the grid start lines up with it. With an
             ' offset of 1, the weekday of the day before the computed first is used. The day
             ' count below is not shifted.
-            Dim HDate2 As Date = HDate.AddDays(-1 * _dayOffset)
-            Dim strEng_Mo_M As String = HDate2.ToString(LS(LNG.WeekDayFormat))
-            intStartEQU = ParseWeekdayName(strEng_Mo_M)
+            Dim HDate2 As Date = HDate.AddDays(-1 * _hijriDayOffset)
+            Dim firstDayName As String = HDate2.ToString(LS(LNG.WeekDayFormat))
+            firstDay = ParseWeekdayName(firstDayName)
 
             Dim HijriMonthDayes As Integer = _hijriCulture.Calendar.GetDaysInMonth(Year1, Month1)
-            FillDayCells(intStartEQU, HijriMonthDayes, Year1, Month1)
+            FillDayCells(firstDay, HijriMonthDayes, Year1, Month1)
 
 
         Else
 
             '((((((((((((( Set Start EQU index and Paint tblDays.Controls )))))))))))))
-            Dim zzz As New DateTime(CInt(Year1), CInt(Month1), 1, _persianCalendar)
+            Dim firstDate As New DateTime(CInt(Year1), CInt(Month1), 1, _persianCalendar)
             ' The DateTime above is built with the Persian calendar, so Year1 and Month1 are
             ' read as Persian values here.
-            Dim strEng_Mo_M As String = zzz.ToString(LS(LNG.WeekDayFormat), _jalaliCulture.DateTimeFormat)
+            Dim firstDayName As String = firstDate.ToString(LS(LNG.WeekDayFormat), _jalaliCulture.DateTimeFormat)
 
-            intStartEQU = ParseWeekdayName(strEng_Mo_M)
+            firstDay = ParseWeekdayName(firstDayName)
 
             ' The Persian month length comes from SunCalendar, not from _persianCalendar.
             Dim JalaliMonthDayes As Integer = SunCalendar.SunCalendar.DaysInMonth(CInt(Year1), CInt(Month1))
 
-            FillDayCells(intStartEQU, JalaliMonthDayes, Year1, Month1)
-
-            Dim xx As String = Date.Now.ToString("yyyy/MM/dd", _displayCulture)
-
-            Dim newCult1 As New System.Globalization.GregorianCalendar
-            Dim khDate1 As New Date(CInt(Mid(xx, 1, 4)), CInt(Mid(xx, 6, 2)), CInt(Mid(xx, 9, 2)), newCult1)
-
-            Dim FirstDay_JalaliInCurrDate As DateTime
-            DateTime.TryParseExact(CStr(_persianCalendar.GetYear(khDate1)) & "/" & Format(_persianCalendar.GetMonth(khDate1), "00") & "/" & Format(_persianCalendar.GetDayOfMonth(khDate1), "00"), "yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture, DateTimeStyles.None, FirstDay_JalaliInCurrDate)
-
+            FillDayCells(firstDay, JalaliMonthDayes, Year1, Month1)
 
         End If
 
@@ -1150,15 +1132,15 @@ Partial Public Class Picker
 
             ' Casting the month number to the enum gives the member name in the title. A
             ' number with no matching member prints as digits.
-            GligorianX = CType(Month1, GregorianMonth)
+            gregorianName = CType(Month1, GregorianMonth)
 
         ElseIf CalenderType = CalendarStyle.Hijri Then
 
-            HijriX = CType(Month1, HijriMonth)
+            hijriName = CType(Month1, HijriMonth)
 
         Else
 
-            JalaliX = CType(Month1, JalaliMonth)
+            jalaliName = CType(Month1, JalaliMonth)
 
         End If
 
@@ -1168,13 +1150,13 @@ Partial Public Class Picker
 
             ' Title layout is month name, a space, year/two-digit month, then the localized
             ' month suffix.
-            DMonth.Text = GligorianX.ToString() & " " & Year1 & "/" & Format(Month1, "00") & LS(LNG.Month)
+            DMonth.Text = gregorianName.ToString() & " " & Year1 & "/" & Format(Month1, "00") & LS(LNG.Month)
 
             DMonth.RightToLeft = System.Windows.Forms.RightToLeft.No
 
         ElseIf CalenderType = CalendarStyle.Hijri Then
 
-            DMonth.Text = HijriX.ToString() & " " & Year1 & "/" & Format(Month1, "00") & LS(LNG.Month)
+            DMonth.Text = hijriName.ToString() & " " & Year1 & "/" & Format(Month1, "00") & LS(LNG.Month)
 
             ' Hijri and Jalali titles are shown right to left, and the Gregorian title left to
             ' right.
@@ -1182,7 +1164,7 @@ Partial Public Class Picker
 
         Else
 
-            DMonth.Text = JalaliX.ToString() & " " & Year1 & "/" & Format(Month1, "00") & LS(LNG.Month)
+            DMonth.Text = jalaliName.ToString() & " " & Year1 & "/" & Format(Month1, "00") & LS(LNG.Month)
 
             DMonth.RightToLeft = System.Windows.Forms.RightToLeft.Yes
 
@@ -1200,7 +1182,7 @@ Partial Public Class Picker
     ''' both must use the same day numbering.
     ''' </summary>
     Private Sub FillDayCells(ByVal firstDay As Integer, ByVal dayCount As Integer, ByVal yearValue As Integer, ByVal monthValue As Integer)
-        Dim FoundEmptyBox As Boolean
+        Dim foundFilledBox As Boolean
 
         ' The subtracted offset rises by one per branch, from 1 for Saturday to 7 for Friday,
         ' so day 1 lands in cell firstDay minus that offset plus 1. When firstDay is below
@@ -1214,15 +1196,15 @@ Partial Public Class Picker
                     ' The tag holds the date as year/MM/dd, with month and day zero-padded.
                     ' The adjacent-month cells use the same layout.
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 1).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 1).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 1).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 1).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 1).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 1).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 1).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 1).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 1).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 1).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 1).ForeColor = _thisMonthDayColor
                 Next
             End If
         ElseIf WeekStartDay = WeekDayGregorian.Sunday Then
@@ -1230,15 +1212,15 @@ Partial Public Class Picker
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 2).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 2).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 2).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 2).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 2).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 2).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 2).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 2).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 2).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 2).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 2).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 2).ForeColor = _thisMonthDayColor
                 Next
             End If
         ElseIf WeekStartDay = WeekDayGregorian.Monday Then
@@ -1246,15 +1228,15 @@ Partial Public Class Picker
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 3).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 3).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 3).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 3).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 3).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 3).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 3).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 3).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 3).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 3).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 3).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 3).ForeColor = _thisMonthDayColor
                 Next
             End If
         ElseIf WeekStartDay = WeekDayGregorian.Tuesday Then
@@ -1262,15 +1244,15 @@ Partial Public Class Picker
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 4).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 4).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 4).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 4).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 4).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 4).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 4).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 4).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 4).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 4).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 4).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 4).ForeColor = _thisMonthDayColor
                 Next
             End If
         ElseIf WeekStartDay = WeekDayGregorian.Wednesday Then
@@ -1278,15 +1260,15 @@ Partial Public Class Picker
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 5).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 5).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 5).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 5).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 5).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 5).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 5).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 5).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 5).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 5).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 5).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 5).ForeColor = _thisMonthDayColor
                 Next
             End If
         ElseIf WeekStartDay = WeekDayGregorian.Thursday Then
@@ -1294,15 +1276,15 @@ Partial Public Class Picker
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 6).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 6).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 6).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 6).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 6).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 6).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 6).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 6).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 6).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 6).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 6).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 6).ForeColor = _thisMonthDayColor
                 Next
             End If
         ElseIf WeekStartDay = WeekDayGregorian.Friday Then
@@ -1310,15 +1292,15 @@ Partial Public Class Picker
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 7).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + 7 + firstDay - 7).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 7).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 7).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 7).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + 7 + firstDay - 7).ForeColor = _thisMonthDayColor
                 Next
             Else
                 For i As Integer = 1 To dayCount
                     tblDays.Controls("lnkDay" & i + firstDay - 7).Text = Format(i, "00")
                     tblDays.Controls("lnkDay" & i + firstDay - 7).Tag = yearValue & "/" & Format(monthValue, "00") & "/" & Format(i, "00")
-                    tblDays.Controls("lnkDay" & i + firstDay - 7).Font = _weekDayFont
-                    tblDays.Controls("lnkDay" & i + firstDay - 7).ForeColor = _titleColor
+                    tblDays.Controls("lnkDay" & i + firstDay - 7).Font = _daysFont
+                    tblDays.Controls("lnkDay" & i + firstDay - 7).ForeColor = _thisMonthDayColor
                 Next
             End If
         End If
@@ -1326,16 +1308,16 @@ Partial Public Class Picker
         ' The flag becomes True as soon as any cell holds text. If all 42 cells are blank the
         ' method returns here, so adjacent-month days, holiday colours and RefreshDayButtons
         ' are all skipped.
-        FoundEmptyBox = False
+        foundFilledBox = False
 
         For p As Integer = 1 To 42
             If tblDays.Controls("lnkDay" & p).Text <> "" Then
-                FoundEmptyBox = True
+                foundFilledBox = True
                 Exit For
             End If
         Next
 
-        If FoundEmptyBox = False Then Exit Sub
+        If foundFilledBox = False Then Exit Sub
 
         If ShowPrevMonth Then
             Dim lastRow As Integer = 0
@@ -1352,22 +1334,22 @@ Partial Public Class Picker
 
             ' The returned string is split on slashes, with the year in part 0 and the month
             ' in part 1. The tags of these cells are built from those parts.
-            Dim BreakFst() As String = AddMonthsToDate(yearValue, monthValue, -1).Split("/"c)
+            Dim prevParts() As String = AddMonthsToDate(yearValue, monthValue, -1).Split("/"c)
             Dim prevMonthCounter As Integer = 0
 
             If CalenderType = CalendarStyle.Gregorian Then
-                prevMonthCounter = Date.DaysInMonth(CInt(BreakFst(0)), CInt(BreakFst(1)))
+                prevMonthCounter = Date.DaysInMonth(CInt(prevParts(0)), CInt(prevParts(1)))
             ElseIf CalenderType = CalendarStyle.Hijri Then
-                prevMonthCounter = _hijriCulture.Calendar.GetDaysInMonth(CInt(BreakFst(0)), CInt(BreakFst(1)))
+                prevMonthCounter = _hijriCulture.Calendar.GetDaysInMonth(CInt(prevParts(0)), CInt(prevParts(1)))
             Else
-                prevMonthCounter = GARTALIN.[Date].SunCalendar.SunCalendar.DaysInMonth(CInt(BreakFst(0)), CInt(BreakFst(1)))
+                prevMonthCounter = GARTALIN.[Date].SunCalendar.SunCalendar.DaysInMonth(CInt(prevParts(0)), CInt(prevParts(1)))
             End If
 
             For i As Integer = 1 To lastRow
                 tblDays.Controls("lnkDay" & i).Text = CStr(prevMonthCounter - lastRow + i)
-                tblDays.Controls("lnkDay" & i).Tag = BreakFst(0) & "/" & Format(CInt(BreakFst(1)), "00") & "/" & Format(prevMonthCounter - lastRow + i, "00")
-                tblDays.Controls("lnkDay" & i).ForeColor = _dayColor
-                tblDays.Controls("lnkDay" & i).Font = _headerFont
+                tblDays.Controls("lnkDay" & i).Tag = prevParts(0) & "/" & Format(CInt(prevParts(1)), "00") & "/" & Format(prevMonthCounter - lastRow + i, "00")
+                tblDays.Controls("lnkDay" & i).ForeColor = _lastMonthDayColor
+                tblDays.Controls("lnkDay" & i).Font = _prevMonthDaysFont
             Next
 
         End If
@@ -1375,15 +1357,15 @@ Partial Public Class Picker
         If ShowNextMonth Then
             Dim frstBox As Integer = 0
 
-            Dim BreakNext() As String = AddMonthsToDate(yearValue, monthValue, 2).Split("/"c)
+            Dim nextParts() As String = AddMonthsToDate(yearValue, monthValue, 2).Split("/"c)
             Dim nextMonthCounter As Integer = 0
 
             If CalenderType = CalendarStyle.Gregorian Then
-                nextMonthCounter = Date.DaysInMonth(CInt(BreakNext(0)), CInt(BreakNext(1)))
+                nextMonthCounter = Date.DaysInMonth(CInt(nextParts(0)), CInt(nextParts(1)))
             ElseIf CalenderType = CalendarStyle.Hijri Then
-                nextMonthCounter = _hijriCulture.Calendar.GetDaysInMonth(CInt(BreakNext(0)), CInt(BreakNext(1)))
+                nextMonthCounter = _hijriCulture.Calendar.GetDaysInMonth(CInt(nextParts(0)), CInt(nextParts(1)))
             Else
-                nextMonthCounter = GARTALIN.[Date].SunCalendar.SunCalendar.DaysInMonth(CInt(BreakNext(0)), CInt(BreakNext(1)))
+                nextMonthCounter = GARTALIN.[Date].SunCalendar.SunCalendar.DaysInMonth(CInt(nextParts(0)), CInt(nextParts(1)))
             End If
 
             ' Cells 29 to 42 are the last two rows. A month of at least 28 days reaches cell
@@ -1396,9 +1378,9 @@ Partial Public Class Picker
             Next
             For i As Integer = 1 To frstBox
                 tblDays.Controls("lnkDay" & 42 - frstBox + i).Text = Format(i, "00")
-                tblDays.Controls("lnkDay" & 42 - frstBox + i).Tag = BreakNext(0) & "/" & Format(CInt(BreakNext(1)), "00") & "/" & Format(i, "00")
-                tblDays.Controls("lnkDay" & 42 - frstBox + i).ForeColor = _todayColor
-                tblDays.Controls("lnkDay" & 42 - frstBox + i).Font = _todayFont
+                tblDays.Controls("lnkDay" & 42 - frstBox + i).Tag = nextParts(0) & "/" & Format(CInt(nextParts(1)), "00") & "/" & Format(i, "00")
+                tblDays.Controls("lnkDay" & 42 - frstBox + i).ForeColor = _nextMonthDaysColor
+                tblDays.Controls("lnkDay" & 42 - frstBox + i).Font = _nextMonthDaysFont
             Next
         End If
 
@@ -1409,14 +1391,14 @@ Partial Public Class Picker
         ' 20, 27, 34 and 41 are coloured.
         If Not FirstHoliday = WeekDayGregorian.None Then
             If FirstHoliday >= WeekStartDay Then
-                Dim FCounter As Integer = FirstHoliday - WeekStartDay + 1
-                For FHC As Integer = 0 To 5
-                    tblDays.Controls("lnkDay" & FCounter + (FHC * 7)).ForeColor = _holidayColor
+                Dim column As Integer = FirstHoliday - WeekStartDay + 1
+                For row As Integer = 0 To 5
+                    tblDays.Controls("lnkDay" & column + (row * 7)).ForeColor = _holidayColor
                 Next
             Else
-                Dim FirstCounter As Integer = 7 - WeekStartDay + FirstHoliday + 1
-                For FirstHC As Integer = 0 To 5
-                    tblDays.Controls("lnkDay" & FirstCounter + (FirstHC * 7)).ForeColor = _holidayColor
+                Dim column As Integer = 7 - WeekStartDay + FirstHoliday + 1
+                For row As Integer = 0 To 5
+                    tblDays.Controls("lnkDay" & column + (row * 7)).ForeColor = _holidayColor
                 Next
             End If
         End If
@@ -1425,14 +1407,14 @@ Partial Public Class Picker
         ' day, the same column is coloured twice.
         If Not SecondHoliday = WeekDayGregorian.None Then
             If SecondHoliday >= WeekStartDay Then
-                Dim F2Counter As Integer = SecondHoliday - WeekStartDay + 1
-                For F2HC As Integer = 0 To 5
-                    tblDays.Controls("lnkDay" & F2Counter + (F2HC * 7)).ForeColor = _holidayColor
+                Dim column As Integer = SecondHoliday - WeekStartDay + 1
+                For row As Integer = 0 To 5
+                    tblDays.Controls("lnkDay" & column + (row * 7)).ForeColor = _holidayColor
                 Next
             Else
-                Dim Frst2Counter As Integer = 7 - WeekStartDay + SecondHoliday + 1
-                For Frst2HC As Integer = 0 To 5
-                    tblDays.Controls("lnkDay" & Frst2Counter + (Frst2HC * 7)).ForeColor = _holidayColor
+                Dim column As Integer = 7 - WeekStartDay + SecondHoliday + 1
+                For row As Integer = 0 To 5
+                    tblDays.Controls("lnkDay" & column + (row * 7)).ForeColor = _holidayColor
                 Next
             End If
         End If
@@ -1585,17 +1567,17 @@ Partial Public Class Picker
 
     Private Sub InitializeToday()
 
-        _monthIndex = 0
+        _monthStep = 0
 
         ' The month and year are read from formatted text and converted implicitly to Integer.
-        ' Only the Hijri values are shifted by _dayOffset days.
-        _gregorianMonth = System.DateTime.Now.ToString("MM", _displayCulture.DateTimeFormat)
-        _hijriMonth = System.DateTime.Now.AddDays(_dayOffset).ToString("MM", _hijriCulture.DateTimeFormat)
+        ' Only the Hijri values are shifted by _hijriDayOffset days.
+        _gregorianMonth = System.DateTime.Now.ToString("MM", _gregorianCulture.DateTimeFormat)
+        _hijriMonth = System.DateTime.Now.AddDays(_hijriDayOffset).ToString("MM", _hijriCulture.DateTimeFormat)
 
         _jalaliMonth = _persianCalendar.GetMonth(System.DateTime.Now)
 
-        _gregorianYear = System.DateTime.Now.ToString("yyyy", _displayCulture.DateTimeFormat)
-        _hijriYear = System.DateTime.Now.AddDays(_dayOffset).ToString("yyyy", _hijriCulture.DateTimeFormat)
+        _gregorianYear = System.DateTime.Now.ToString("yyyy", _gregorianCulture.DateTimeFormat)
+        _hijriYear = System.DateTime.Now.AddDays(_hijriDayOffset).ToString("yyyy", _hijriCulture.DateTimeFormat)
 
         _jalaliYear = _persianCalendar.GetYear(System.DateTime.Now)
 
@@ -1784,31 +1766,25 @@ Partial Public Class Picker
     ''' path. What a click does depends on the current view mode.
     ''' </summary>
     Private Sub NavigateForward(ByVal sender As Object, ByVal e As System.EventArgs) Handles GlassButton1.Click, DNextMonth.Click, GlassButton4.Click
-        _monthIndex = 1 ' Next Month
+        _monthStep = 1 ' Next Month
         If CalendarViewMode = ViewMode.Month Then
 
             If CalenderType = CalendarStyle.Gregorian Then
                 ' AddMonthsToDate returns a "/"-separated string. Element 0 is the year and
                 ' element 1 the month; any later parts are ignored here.
-                Dim gy() As String = AddMonthsToDate(_gregorianYear, _gregorianMonth, _monthIndex).Split("/")
-                Dim gy_intY = gy(0)
-                Dim gy_intM = gy(1)
+                Dim gregorianParts() As String = AddMonthsToDate(_gregorianYear, _gregorianMonth, _monthStep).Split("/")
                 ' The year and month are still strings at this point and are converted implicitly
                 ' when passed.
-                PaintMonthDays(gy_intY, gy_intM)
+                PaintMonthDays(gregorianParts(0), gregorianParts(1))
             ElseIf CalenderType = CalendarStyle.Hijri Then
 
-                Dim Hejri() As String = AddMonthsToDate(_hijriYear, _hijriMonth, _monthIndex).Split("/")
-                Dim Hejri_intY = Hejri(0)
-                Dim Hejri_intM = Hejri(1)
-                PaintMonthDays(Hejri_intY, Hejri_intM)
+                Dim hijriParts() As String = AddMonthsToDate(_hijriYear, _hijriMonth, _monthStep).Split("/")
+                PaintMonthDays(hijriParts(0), hijriParts(1))
 
             ElseIf CalenderType = CalendarStyle.Jalali Then
 
-                Dim shamsi() As String = AddMonthsToDate(_jalaliYear, _jalaliMonth, _monthIndex).Split("/")
-                Dim shamsi_intY = shamsi(0)
-                Dim shamsi_intM = shamsi(1)
-                PaintMonthDays(shamsi_intY, shamsi_intM)
+                Dim jalaliParts() As String = AddMonthsToDate(_jalaliYear, _jalaliMonth, _monthStep).Split("/")
+                PaintMonthDays(jalaliParts(0), jalaliParts(1))
 
             End If
         ElseIf CalendarViewMode = ViewMode.Year Then
@@ -1872,28 +1848,22 @@ Partial Public Class Picker
     ''' AddMonthsToDate.
     ''' </summary>
     Private Sub NavigateBack(ByVal sender As Object, ByVal e As System.EventArgs) Handles GlassButton2.Click, DPrevMonth.Click, GlassButton3.Click
-        _monthIndex = -1 ' Prev Month
+        _monthStep = -1 ' Prev Month
         If CalendarViewMode = ViewMode.Month Then
 
             If CalenderType = CalendarStyle.Gregorian Then
-                Dim gy() As String = AddMonthsToDate(_gregorianYear, _gregorianMonth, _monthIndex).Split("/")
-                Dim gy_intY = gy(0)
-                Dim gy_intM = gy(1)
-                PaintMonthDays(gy_intY, gy_intM)
+                Dim gregorianParts() As String = AddMonthsToDate(_gregorianYear, _gregorianMonth, _monthStep).Split("/")
+                PaintMonthDays(gregorianParts(0), gregorianParts(1))
             ElseIf CalenderType = CalendarStyle.Hijri Then
 
-                Dim Hejri() As String = AddMonthsToDate(_hijriYear, _hijriMonth, _monthIndex).Split("/")
-                Dim Hejri_intY = Hejri(0)
-                Dim Hejri_intM = Hejri(1)
+                Dim hijriParts() As String = AddMonthsToDate(_hijriYear, _hijriMonth, _monthStep).Split("/")
 
-                PaintMonthDays(Hejri_intY, Hejri_intM)
+                PaintMonthDays(hijriParts(0), hijriParts(1))
 
             ElseIf CalenderType = CalendarStyle.Jalali Then
 
-                Dim shamsi() As String = AddMonthsToDate(_jalaliYear, _jalaliMonth, _monthIndex).Split("/")
-                Dim shamsi_intY = shamsi(0)
-                Dim shamsi_intM = shamsi(1)
-                PaintMonthDays(shamsi_intY, shamsi_intM)
+                Dim jalaliParts() As String = AddMonthsToDate(_jalaliYear, _jalaliMonth, _monthStep).Split("/")
+                PaintMonthDays(jalaliParts(0), jalaliParts(1))
 
             End If
         ElseIf CalendarViewMode = ViewMode.Year Then
@@ -1987,10 +1957,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Overloads Property SubtitleFont() As Font
         Get
-            Return Me._dayFont
+            Return Me._subtitleFont
         End Get
         Set(ByVal value As Font)
-            _dayFont = value
+            _subtitleFont = value
             ApplyFonts()
         End Set
     End Property
@@ -1999,10 +1969,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property DaysFont() As Font
         Get
-            Return Me._weekDayFont
+            Return Me._daysFont
         End Get
         Set(ByVal value As Font)
-            _weekDayFont = value
+            _daysFont = value
             InitializeToday()
         End Set
     End Property
@@ -2011,10 +1981,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property PrevMonthDaysFont() As Font
         Get
-            Return Me._headerFont
+            Return Me._prevMonthDaysFont
         End Get
         Set(ByVal value As Font)
-            _headerFont = value
+            _prevMonthDaysFont = value
             InitializeToday()
         End Set
     End Property
@@ -2023,10 +1993,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property NextMonthDaysFont() As Font
         Get
-            Return Me._todayFont
+            Return Me._nextMonthDaysFont
         End Get
         Set(ByVal value As Font)
-            _todayFont = value
+            _nextMonthDaysFont = value
             InitializeToday()
         End Set
     End Property
@@ -2040,10 +2010,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Overloads Property MonthNameFont() As Font
         Get
-            Return Me._selectedFont
+            Return Me._monthNameFont
         End Get
         Set(ByVal value As Font)
-            _selectedFont = value
+            _monthNameFont = value
             ApplyFonts()
         End Set
     End Property
@@ -2052,10 +2022,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Overloads Property OptionButtonFont() As Font
         Get
-            Return Me._holidayFont
+            Return Me._optionButtonFont
         End Get
         Set(ByVal value As Font)
-            _holidayFont = value
+            _optionButtonFont = value
             ApplyFonts()
         End Set
     End Property
@@ -2064,10 +2034,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property ThisMonthDayColor() As Color
         Get
-            Return Me._titleColor
+            Return Me._thisMonthDayColor
         End Get
         Set(ByVal value As Color)
-            _titleColor = value
+            _thisMonthDayColor = value
             InitializeToday()
         End Set
     End Property
@@ -2076,10 +2046,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property LastMonthDayColor() As Color
         Get
-            Return Me._dayColor
+            Return Me._lastMonthDayColor
         End Get
         Set(ByVal value As Color)
-            _dayColor = value
+            _lastMonthDayColor = value
             InitializeToday()
         End Set
     End Property
@@ -2088,10 +2058,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property NextMonthDaysColor() As Color
         Get
-            Return Me._todayColor
+            Return Me._nextMonthDaysColor
         End Get
         Set(ByVal value As Color)
-            _todayColor = value
+            _nextMonthDaysColor = value
             InitializeToday()
         End Set
     End Property
@@ -2143,12 +2113,11 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Options")>
     Public Property ShowPrevMonth() As Boolean
         Get
-            ' This value is backed by _showToday. The setter redraws the grid so the change is
-            ' visible at once.
-            Return Me._showToday
+            ' The setter redraws the grid so the change is visible at once.
+            Return Me._showPrevMonth
         End Get
         Set(ByVal value As Boolean)
-            _showToday = value
+            _showPrevMonth = value
             InitializeToday()
         End Set
     End Property
@@ -2162,11 +2131,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Options")>
     Public Property ShowNextMonth() As Boolean
         Get
-            ' This value is backed by _showHolidays.
-            Return Me._showHolidays
+            Return Me._showNextMonth
         End Get
         Set(ByVal value As Boolean)
-            _showHolidays = value
+            _showNextMonth = value
             InitializeToday()
         End Set
     End Property
@@ -2213,11 +2181,11 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Options")>
     Public Property FirstHoliday() As WeekDayGregorian
         Get
-            Return _startWeekDay
+            Return _firstHoliday
         End Get
         Set(ByVal value As WeekDayGregorian)
             ' Holiday days are coloured when the grid is built, so the grid is rebuilt here.
-            _startWeekDay = value
+            _firstHoliday = value
             InitializeToday()
         End Set
     End Property
@@ -2229,10 +2197,10 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Options")>
     Public Property SecondHoliday() As WeekDayGregorian
         Get
-            Return _endWeekDay
+            Return _secondHoliday
         End Get
         Set(ByVal value As WeekDayGregorian)
-            _endWeekDay = value
+            _secondHoliday = value
             InitializeToday()
         End Set
     End Property
@@ -2255,14 +2223,14 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Options")>
     Public Property HijriCorrection() As Integer
         Get
-            Return _dayOffset
+            Return _hijriDayOffset
         End Get
         Set(ByVal value As Integer)
             ' The correction can be any integer; no range is checked here.
-            _dayOffset = value
+            _hijriDayOffset = value
             ' This clears the step left by the last navigation before the today button and grid
             ' are rebuilt with the new correction.
-            _monthIndex = 0
+            _monthStep = 0
             UpdateTodayButton()
             InitializeToday()
         End Set
@@ -2272,11 +2240,11 @@ Partial Public Class Picker
     <System.ComponentModel.Category("Calendar Appearance")>
     Public Property SelectedDate() As String
         Get
-            Return _dateFormat
+            Return _selectedDate
         End Get
         Set(ByVal value As String)
             ' Setting this only stores the string. Nothing is validated or redrawn.
-            _dateFormat = value
+            _selectedDate = value
         End Set
     End Property
 
