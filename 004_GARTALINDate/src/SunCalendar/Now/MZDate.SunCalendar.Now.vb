@@ -22,10 +22,10 @@ Namespace SunCalendar.Now
         Private cuMonth As Integer
         Private cuDay As Integer
 
-        Private englishCalendor As Globalization.CultureInfo
+        Private englishCulture As Globalization.CultureInfo
         Private persianCultureInfo As Globalization.CultureInfo
-        Private hijriCalendor As Globalization.HijriCalendar
-        Private gGalendor As Globalization.GregorianCalendar
+        Private hijriCalendar As Globalization.HijriCalendar
+        Private gregorianCalendar As Globalization.GregorianCalendar
 #End Region
 
         ''' <summary>
@@ -44,10 +44,10 @@ Namespace SunCalendar.Now
             ' months. The rows differ only in the last column, the year length of 365 or 366.
             monthDayV = New Integer(,) {{0, 31, 62, 93, 124, 155, 186, 216, 246, 276, 306, 336, 365}, _
                                         {0, 31, 62, 93, 124, 155, 186, 216, 246, 276, 306, 336, 366}}
-            englishCalendor = New Globalization.CultureInfo("EN-US")
+            englishCulture = New Globalization.CultureInfo("EN-US")
             persianCultureInfo = New Globalization.CultureInfo("fa")
-            hijriCalendor = New Globalization.HijriCalendar
-            gGalendor = New Globalization.GregorianCalendar(Globalization.GregorianCalendarTypes.USEnglish)
+            hijriCalendar = New Globalization.HijriCalendar
+            gregorianCalendar = New Globalization.GregorianCalendar(Globalization.GregorianCalendarTypes.USEnglish)
         End Sub
 
         ''' <summary>
